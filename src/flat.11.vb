@@ -1,9 +1,6 @@
 Partial Public Class flat
     Inherits System.Windows.Forms.Form
 
-    Private Property adap1 As OleDb.OleDbDataAdapter
-    Private Property conn1 As OleDb.OleDbConnection
-
     ''' <summary>
     ''' Dates are day/month/year strings. The charge runs from the 5th of the month after the due
     ''' date, at 70 per elapsed day, and is 0 up to and including that day.

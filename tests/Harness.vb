@@ -1,0 +1,164 @@
+' Test helpers: the program's databases made fresh where its code looks for them
+' (Application.StartupPath, here the test host's folder), one thread that owns every form, as
+' in the program, and answers to the modal dialogs that a job opens.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Module Harness
+
+    Public ReadOnly Folder As String = Application.StartupPath
+    Private ReadOnly Schema As String = Path.GetDirectoryName(New Uri(GetType(Harness).Assembly.CodeBase).LocalPath)
+
+    ''' <summary>Text of each message box shown during the test, in order.</summary>
+    Public Messages As New List(Of String)
+    Private ReadOnly message_answers As New Queue(Of DialogResult)
+    Private ReadOnly dialog_answers As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly answering As New Dictionary(Of Form, Func(Of Form, Boolean))
+    Private ReadOnly jobs As New Concurrent.BlockingCollection(Of Action)
+    Private ui_thread As Thread
+
+    ''' <summary>Runs a test on the forms' thread, with fresh databases.</summary>
+    Public Sub Run(body As Action)
+        If ui_thread Is Nothing Then
+            ui_thread = New Thread(AddressOf Ui_loop) With {.IsBackground = True}
+            ui_thread.SetApartmentState(ApartmentState.STA)
+            ui_thread.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Dim done As New ManualResetEventSlim()
+        jobs.Add(Sub()
+                     Try
+                         Messages.Clear()
+                         message_answers.Clear()
+                         dialog_answers.Clear()
+                         Fresh_databases()
+                         body()
+                     Catch ex As Exception
+                         failure = ex
+                     Finally
+                         done.Set()
+                     End Try
+                 End Sub)
+        If Not done.Wait(TimeSpan.FromMinutes(5)) Then Throw New TimeoutException("the job did not end")
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    Private Sub Ui_loop()
+        Dim pump As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler pump.Tick, AddressOf Answer_dialogs
+        pump.Start()
+        For Each job In jobs.GetConsumingEnumerable()
+            job()
+        Next
+    End Sub
+
+    ''' <summary>The answers to the next message boxes (Yes or OK when none is left).</summary>
+    Public Sub Answer(ParamArray results() As DialogResult)
+        For Each r In results
+            message_answers.Enqueue(r)
+        Next
+    End Sub
+
+    ''' <summary>What to do with the next modal form (closed as Cancel when none is left): called
+    ''' on each tick until it returns True.</summary>
+    Public Sub On_dialog(handler As Func(Of Form, Boolean))
+        dialog_answers.Enqueue(handler)
+    End Sub
+
+    Private Sub Answer_dialogs(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Not f.Visible Then
+                answering.Remove(f)
+            ElseIf f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(message_answers.Count > 0, message_answers.Dequeue(), DialogResult.Yes)
+            Else
+                If Not answering.ContainsKey(f) Then
+                    answering(f) = If(dialog_answers.Count > 0, dialog_answers.Dequeue(), Function(d)
+                                                                                            d.DialogResult = DialogResult.Cancel
+                                                                                            Return True
+                                                                                        End Function)
+                End If
+                If answering(f) IsNot Nothing AndAlso answering(f)(f) Then answering(f) = Nothing
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lets the forms handle what is waiting for them, as the message loop does.</summary>
+    Public Sub Wait(milliseconds As Integer)
+        Dim until As Date = Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Now < until
+    End Sub
+
+    Private ReadOnly Files As String() = {"database.mdb", "database_1_1.mdb", "database_1_2.mdb", "update1_0.mdb"}
+
+    Public Sub Fresh_databases()
+        For Each f In Files
+            File.Delete(Path.Combine(Folder, f))
+        Next
+        File.WriteAllBytes(Path.Combine(Folder, "database.mdb"), New Byte() {})
+        Execute_on("database_1_1.mdb", File.ReadAllText(Path.Combine(Schema, "database_1_1.sql")))
+        Execute_on("database_1_2.mdb", File.ReadAllText(Path.Combine(Schema, "database_1_2.sql")))
+        Execute_on("update1_0.mdb", File.ReadAllText(Path.Combine(Schema, "update1_0.sql")))
+    End Sub
+
+    Private Function Open(file As String) As Mono.Data.Sqlite.SqliteConnection
+        Dim c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(Folder, file))
+        c.Open()
+        Return c
+    End Function
+
+    Public Sub Execute_on(file As String, sql As String, ParamArray values() As Object)
+        Using c = Open(file), cmd = c.CreateCommand()
+            cmd.CommandText = sql
+            For Each v In values
+                cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = v})
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Public Sub Execute(sql As String, ParamArray values() As Object)
+        Execute_on("database_1_2.mdb", sql, values)
+    End Sub
+
+    Public Function Query_on(file As String, sql As String, ParamArray values() As Object) As DataTable
+        Using c = Open(file), cmd = c.CreateCommand()
+            cmd.CommandText = sql
+            For Each v In values
+                cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = v})
+            Next
+            Dim result As New DataTable()
+            Using r = cmd.ExecuteReader()
+                result.Load(r)
+            End Using
+            Return result
+        End Using
+    End Function
+
+    Public Function Query(sql As String, ParamArray values() As Object) As DataTable
+        Return Query_on("database_1_2.mdb", sql, values)
+    End Function
+
+    ''' <summary>Signs in through the sign-in screen, as the program starts.</summary>
+    Public Function Sign_in(account As String, password As String) As login
+        Dim screen As New login()
+        screen.Show()
+        screen.user_txt.Text = account
+        screen.pass_txt.Text = password
+        screen.login_btn.PerformClick()
+        Return screen
+    End Function
+
+    ''' <summary>Clicks a main-window menu and returns the window it opened.</summary>
+    Public Function Open_from_menu(item As MenuItem) As Form
+        xmain_start.Activate()
+        Wait(100)
+        item.PerformClick()
+        Wait(100)
+        Return xmain_start.MdiChildren.Last()
+    End Function
+
+End Module

@@ -161,4 +161,35 @@ Module Harness
         Return xmain_start.MdiChildren.Last()
     End Function
 
+    ''' <summary>The PDF files that the job printed on the PDF printer of stubs/printer.sh, once
+    ''' the print queue is empty.</summary>
+    Public Function Printed(job As Action) As List(Of String)
+        Dim out As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(out)
+        Dim before = Directory.GetFiles(out, "*.pdf")
+        job()
+        Dim until As Date = Now.AddSeconds(60)
+        Do
+            Wait(300)
+        Loop While Now < until AndAlso Shell_output("lpstat", "-o").Trim() <> ""
+        Wait(500)
+        Return Directory.GetFiles(out, "*.pdf").Except(before).OrderBy(Function(f) File.GetLastWriteTime(f)).ToList()
+    End Function
+
+    Public Function Pages(pdfs As List(Of String)) As Integer
+        Return pdfs.Sum(Function(f) CInt(Text.RegularExpressions.Regex.Match(Shell_output("pdfinfo", f), "Pages:\s+(\d+)").Groups(1).Value))
+    End Function
+
+    ''' <summary>The text printed on the pages, as pdftotext reads it.</summary>
+    Public Function Text_of(pdfs As List(Of String)) As String
+        Return String.Join(vbLf, pdfs.Select(Function(f) Shell_output("pdftotext", "-layout " & f & " -")))
+    End Function
+
+    Public Function Shell_output(command As String, arguments As String) As String
+        Dim p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+
 End Module

@@ -635,4 +635,33 @@ Module Grobal_function
 
         Return backupDB_name
     End Function
+    ''' <summary>
+    ''' Runs one statement on strConn; the values are bound to its ? marks in their order.
+    ''' </summary>
+    Sub run_sql(ByVal sql As String, ByVal ParamArray values() As Object)
+        Dim cmd_conn As New OleDbConnection
+        cmd_conn.ConnectionString = Global_Var.strConn
+        cmd_conn.Open()
+        Try
+            Dim cmd As New OleDbCommand(sql, cmd_conn)
+            For Each v As Object In values
+                cmd.Parameters.AddWithValue("?", v)
+            Next
+            cmd.ExecuteNonQuery()
+        Finally
+            cmd_conn.Close()
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Fills one table of a DataSet from a query on strConn, with its values bound as run_sql does.
+    ''' </summary>
+    Sub fill_sql(ByVal dat As DataSet, ByVal table As String, ByVal sql As String, ByVal ParamArray values() As Object)
+        Dim cmd_conn As New OleDbConnection
+        cmd_conn.ConnectionString = Global_Var.strConn
+        Dim adap As New OleDbDataAdapter(sql, cmd_conn)
+        For Each v As Object In values
+            adap.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        adap.Fill(dat, table)
+    End Sub
 End Module

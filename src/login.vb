@@ -47,12 +47,8 @@ Public Class login
         user_txt.Text = UCase(user_txt.Text)
         pass_txt.Text = UCase(pass_txt.Text)
 
-        Dim chk_conn As New OleDb.OleDbConnection
-        chk_conn.ConnectionString = strConn
         Dim dat As New DataSet
-        Dim adap As New OleDb.OleDbDataAdapter("SELECT * FROM account WHERE username_DB=?", chk_conn)
-        adap.SelectCommand.Parameters.AddWithValue("username_DB", user_txt.Text)
-        adap.Fill(dat, "account")
+        fill_sql(dat, "account", "SELECT * FROM account WHERE username_DB=?", user_txt.Text)
 
         If dat.Tables("account").Rows.Count = 0 Then
             MsgBox("ไม่มี User นี้ในระบบ", MsgBoxStyle.Critical, "เข้าสู่ระบบ")

@@ -35,6 +35,10 @@ Module Harness
                      Catch ex As Exception
                          failure = ex
                      Finally
+                         If Not xmain_start.IsDisposed Then xmain_start.Dispose()
+                         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Visible).ToList()
+                             f.Dispose()
+                         Next
                          done.Set()
                      End Try
                  End Sub)
@@ -152,14 +156,37 @@ Module Harness
         Return screen
     End Function
 
-    ''' <summary>Clicks a main-window menu and returns the window it opened.</summary>
+    ''' <summary>Clicks a main-window menu and returns the window it opened. (With no window
+    ''' manager under Xvfb no form is active, so the window opens on its own, not inside the
+    ''' main window.)</summary>
     Public Function Open_from_menu(item As MenuItem) As Form
-        xmain_start.Activate()
-        Wait(100)
+        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
         item.PerformClick()
         Wait(100)
-        Return xmain_start.MdiChildren.Last()
+        Return Application.OpenForms.Cast(Of Form)().Except(before).Single()
     End Function
+
+    ''' <summary>Raises a control's event as the user's key or mouse does (its protected On... method).</summary>
+    Public Sub Raise(c As Control, on_method As String, args As EventArgs)
+        c.GetType().GetMethod(on_method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {args})
+    End Sub
+
+    Public Sub Key_down(c As Control, key As Keys)
+        Raise(c, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    ''' <summary>Types into a box key by key: a key that its KeyPress filter refuses is not added.</summary>
+    Public Sub Type_text(c As Control, text As String)
+        For Each ch As Char In text
+            Dim e As New KeyPressEventArgs(ch)
+            Raise(c, "OnKeyPress", e)
+            If Not e.Handled Then c.Text &= ch
+        Next
+    End Sub
+
+    Public Sub Mouse_up(c As Control)
+        Raise(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+    End Sub
 
     ''' <summary>The PDF files that the job printed on the PDF printer of stubs/printer.sh, once
     ''' the print queue is empty.</summary>

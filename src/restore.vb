@@ -95,9 +95,9 @@ Public Class restore
         Dim result3 As Object = False
 
         For i = 0 To files1.Length - 1
-            ' This is an exact string match against each directory entry, so a difference in
-            ' letter case or path form leaves result1 False even when the folder exists.
-            If files1(CInt(i)) = restore_path_txt.Text & bk_fld_name Then
+            ' This is an exact match of each entry's name, so a difference in letter case leaves
+            ' result1 False even when the folder exists.
+            If get_filename(files1(CInt(i))) = bk_fld_name Then
                 result1 = True
                 Exit For
             End If
@@ -133,7 +133,7 @@ Public Class restore
                 If result5 Then
                     ' This leaves "date_run_letter"; convertdat(0) is the date and convertdat(1)
                     ' the run number used to build all four set file names.
-                    Dim intn As Object = files2(CInt(i)).Replace("stockMNbackup", "").Replace(restore_path_txt.Text & bk_fld_name & "\", "").Replace(".bak", "")
+                    Dim intn As Object = get_filename(files2(CInt(i))).Replace("stockMNbackup", "").Replace(".bak", "")
                     Dim convertdat As Object = intn.Split("_")
                     Dim data_a As Object = restore_path_txt.Text & bk_fld_name & "\" & "stockMNbackup" & convertdat(0) & "_" & convertdat(1) & "_" & "A" & ".bak"
                     Dim data_b As Object = restore_path_txt.Text & bk_fld_name & "\" & "stockMNbackup" & convertdat(0) & "_" & convertdat(1) & "_" & "B" & ".bak"
@@ -206,7 +206,7 @@ Public Class restore
 
     Private Function get_filename(ByVal path As String) As String
         Dim data4 As String = path
-        Dim data3() As Object = data4.Split("\")
+        Dim data3() As Object = data4.Split("\"c, "/"c)
         Return CStr(data3(data3.Length - 1))
     End Function
 

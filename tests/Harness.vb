@@ -15,6 +15,9 @@ Module Harness
     Private ReadOnly answering As New Dictionary(Of Form, Func(Of Form, Boolean))
     Private ReadOnly jobs As New Concurrent.BlockingCollection(Of Action)
     Private ui_thread As Thread
+    Private job_started As Date
+    Private handler_failure As Exception
+    Private ReadOnly busy As New HashSet(Of Form)
 
     ''' <summary>Runs a test on the forms' thread, with fresh databases.</summary>
     Public Sub Run(body As Action)
@@ -27,11 +30,14 @@ Module Harness
         Dim done As New ManualResetEventSlim()
         jobs.Add(Sub()
                      Try
+                         job_started = Now
                          Messages.Clear()
                          message_answers.Clear()
                          dialog_answers.Clear()
                          Fresh_databases()
+                         handler_failure = Nothing
                          body()
+                         If handler_failure IsNot Nothing Then Throw handler_failure
                      Catch ex As Exception
                          failure = ex
                      Finally
@@ -69,22 +75,49 @@ Module Harness
     End Sub
 
     Private Sub Answer_dialogs(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible Then
-                answering.Remove(f)
-            ElseIf f.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                f.DialogResult = If(message_answers.Count > 0, message_answers.Dequeue(), DialogResult.Yes)
-            Else
-                If Not answering.ContainsKey(f) Then
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal AndAlso o.Visible).ToList()
+            If Not answering.ContainsKey(f) Then
+                AddHandler f.VisibleChanged, AddressOf Dialog_closed
+                If f.GetType().Name = "MessageBoxForm" Then
+                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                    Dim result = If(message_answers.Count > 0, message_answers.Dequeue(), DialogResult.Yes)
+                    answering(f) = Function(d)
+                                       d.DialogResult = result
+                                       Return True
+                                   End Function
+                Else
                     answering(f) = If(dialog_answers.Count > 0, dialog_answers.Dequeue(), Function(d)
                                                                                             d.DialogResult = DialogResult.Cancel
                                                                                             Return True
                                                                                         End Function)
                 End If
-                If answering(f) IsNot Nothing AndAlso answering(f)(f) Then answering(f) = Nothing
+            End If
+            If Now > job_started.AddMinutes(2) Then
+                f.DialogResult = DialogResult.Cancel ' a dialog left open would hang every later test
+            ElseIf answering(f) IsNot Nothing AndAlso Not busy.Contains(f) Then
+                ' The handler runs after this tick, so that the timer answers its own message boxes.
+                Dim handler = answering(f)
+                busy.Add(f)
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    Dim done = True
+                                                    Try
+                                                        done = handler(f)
+                                                    Catch ex As Exception
+                                                        handler_failure = ex
+                                                        f.DialogResult = DialogResult.Cancel
+                                                    End Try
+                                                    busy.Remove(f)
+                                                    If done AndAlso answering.ContainsKey(f) Then answering(f) = Nothing
+                                                End Sub))
             End If
         Next
+    End Sub
+
+    Private Sub Dialog_closed(sender As Object, e As EventArgs)
+        Dim f = CType(sender, Form)
+        If f.Visible Then Return
+        RemoveHandler f.VisibleChanged, AddressOf Dialog_closed
+        answering.Remove(f)
     End Sub
 
     ''' <summary>Lets the forms handle what is waiting for them, as the message loop does.</summary>

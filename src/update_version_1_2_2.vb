@@ -53,7 +53,7 @@ Public Class update_version_1_2_2
   ''' Activated can fire again whenever the form regains focus. Enabling a timer that is already
   ''' running changes nothing. The pointer is placed at the form centre, 20 pixels higher.
   ''' </summary>
-  Private Sub update_version_1_2_2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+  Private Sub update_version_1_2_2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.Shown
     Cursor.Position = New Point(Me.DesktopBounds.X + (Me.Width / 2), Me.DesktopBounds.Y - 20 + (Me.Height / 2))
     Me.Timer1.Enabled = True
   End Sub

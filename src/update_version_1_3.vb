@@ -32,7 +32,7 @@ Public Class update_version_1_3
     Private Sub update_version_1_3_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Validating
     End Sub
 
-    Private Sub update_version_1_3_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub update_version_1_3_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
         ' This centres the cursor on the form, 20 pixels above the middle, and starts the
         ' countdown. Activated can fire again, and enabling the timer again changes nothing.
         Cursor.Position = New Point(Me.DesktopBounds.X + Me.Width / 2, Me.DesktopBounds.Y - 20 + Me.Height / 2)

@@ -378,16 +378,15 @@ Public Class update_version_1_2_2
     Dim copyNumber
     copyNumber = 1
     Dim fileDestination As String = appPath & Purpose
-    ' Splits on the first "." of the full path, so appPath and Purpose may contain no dot except
-    ' the extension's.
-    Dim name = (fileDestination.Split(".")(0)) & copyNumber & "."
-    fileDestination = name & (fileDestination.Split(".")(1))
+    ' Splits at the last "." of the full path, the extension's; appPath may contain dots.
+    Dim name = (fileDestination.Remove(fileDestination.LastIndexOf("."))) & copyNumber & "."
+    fileDestination = name & (fileDestination.Substring(fileDestination.LastIndexOf(".") + 1))
     If overWrite = False Then
       Do While File.Exists(fileDestination) = True
         Dim tmp As String
         ' Strips as many trailing characters as copyNumber-1 has digits, then appends copyNumber.
         ' At 11 it removes "10" and appends "11".
-        tmp = (fileDestination.Split(".")(0).Substring(0, fileDestination.Split(".")(0).Length - (copyNumber - 1).ToString.Length) & copyNumber & "." & (fileDestination.Split(".")(1)))
+        tmp = (fileDestination.Remove(fileDestination.LastIndexOf(".")).Substring(0, fileDestination.Remove(fileDestination.LastIndexOf(".")).Length - (copyNumber - 1).ToString.Length) & copyNumber & "." & (fileDestination.Substring(fileDestination.LastIndexOf(".") + 1)))
         fileDestination = tmp
         copyNumber += 1
       Loop

@@ -579,8 +579,8 @@ Public Class update_version_1_3
 
 
         tmpFileName = startPath & Purpose
-        ' The split on "." assumes the only dot in the full path is the one before the extension.
-        fileParts = tmpFileName.Split(".")
+        ' The split is at the last ".", the one before the extension; the folder may contain dots.
+        fileParts = {tmpFileName.Remove(tmpFileName.LastIndexOf(".")), tmpFileName.Substring(tmpFileName.LastIndexOf(".") + 1)}
         tmpFileName = fileParts(0) & loopnow & "." & fileParts(1)
 
         If Not overWrite Then
@@ -588,7 +588,7 @@ Public Class update_version_1_3
             ' on. The first pass strips the one character of "0" and rebuilds BACKUP1 again. After
             ' that, each pass strips the previous number, so BACKUP9 becomes BACKUP10.
             While File.Exists(tmpFileName)
-                myFiles = tmpFileName.Split(".")
+                myFiles = {tmpFileName.Remove(tmpFileName.LastIndexOf(".")), tmpFileName.Substring(tmpFileName.LastIndexOf(".") + 1)}
                 tmpFileName = myFiles(0).Substring(0, myFiles(0).Length - (loopnow - 1).ToString.Length) & loopnow & "." & myFiles(1)
                 loopnow += 1
             End While

@@ -15,7 +15,7 @@ Partial Public Class flat
         If tmpArr(1) = 12 Then
             tmpArr(2) = CStr(CInt(tmpArr(2) + 1))
         End If
-        tmpArr(1) = CStr(CInt(tmpArr(1) + 1))
+        tmpArr(1) = CStr(CInt(tmpArr(1)) Mod 12 + 1)
 
         arrDate_now = tmp_date_now_para.Split("/")
         tmp_day = tmpArr(0)

@@ -101,13 +101,14 @@ Partial Public Class flat
                             cnnStr3 = Nothing
                             sql = "INSERT INTO unit_water (" & unit_water_cols & ") VALUES ("
                             ' This reading id comes from its own create_list_number call, not from
-                            ' the batch number.
-                            sql &= "'W" & create_list_number() & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Grobal_function.Convert_for_compare_date(Now.Date) & "')"
+                            ' the batch number; the row kept below for the invoice carries the same id.
+                            Dim id_w As String = "W" & create_list_number()
+                            sql &= "'" & id_w & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Grobal_function.Convert_for_compare_date(Now.Date) & "')"
                             Dim oCmd2 As New OleDbCommand(sql, conn1)
                             oCmd2.Parameters.AddWithValue("?", tbGrid1.Tables("room").Rows(i)("room_number_DB"))
                             oCmd2.ExecuteNonQuery()
                             conn1.Close()
-                            Dim strAry() As String = {"W" & indexnumber_bai_nee_chk, tbGrid1.Tables("room").Rows(i)("room_number_DB"), "0", "0", Now.Date}
+                            Dim strAry() As String = {id_w, tbGrid1.Tables("room").Rows(i)("room_number_DB"), "0", "0", Now.Date}
                             tbGrid.Tables("unit_water").Rows.Add(strAry)
                         End If
                         ' check 
@@ -123,12 +124,13 @@ Partial Public Class flat
                             cnnStr3.Open()
                             cnnStr3 = Nothing
                             sql = "INSERT INTO unit_electric (" & unit_electric_cols & ") VALUES ("
-                            sql &= "'E" & create_list_number() & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Grobal_function.Convert_for_compare_date(Now.Date) & "')"
+                            Dim id_e As String = "E" & create_list_number()
+                            sql &= "'" & id_e & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Grobal_function.Convert_for_compare_date(Now.Date) & "')"
                             Dim oCmd3 As New OleDbCommand(sql, conn1)
                             oCmd3.Parameters.AddWithValue("?", tbGrid1.Tables("room").Rows(i)("room_number_DB"))
                             oCmd3.ExecuteNonQuery()
                             conn1.Close()
-                            Dim strAry() As String = {"W" & indexnumber_bai_nee_chk, tbGrid1.Tables("room").Rows(i)("room_number_DB"), "0", "0", Now.Date}
+                            Dim strAry() As String = {id_e, tbGrid1.Tables("room").Rows(i)("room_number_DB"), "0", "0", Now.Date}
                             tbGrid.Tables("unit_electric").Rows.Add(strAry)
                         End If
                         ' end check

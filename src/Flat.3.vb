@@ -294,6 +294,7 @@ Partial Public Class flat
 
     Private Sub Process_prt()
 
+        RemoveHandler prtDoc.PrintPage, AddressOf StringToPrint_Print
         AddHandler prtDoc.PrintPage, AddressOf StringToPrint_Print
 
         If print_state_now = "rubjai" Then

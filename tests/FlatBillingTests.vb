@@ -192,9 +192,11 @@ Public Class FlatBillingTests
                               Next
                               Assert.Equal(0, fines(0))
                               Assert.Equal(Math.Max(0, Now.Day - 5) * 70, fines(1))
-                              ' December's invoice is due by 5 January of the next year.
-                              Assert.True(fines(2) > 0 OrElse Now.DayOfYear <= 5)
-                              Assert.InRange(fines(3) - fines(2), 365 * 70, 366 * 70)
+                              ' December's invoice is due by 5 January of the next year; a year older, a year's fine more.
+                              If Now.DayOfYear > 5 Then
+                                  Assert.True(fines(2) > 0)
+                                  Assert.InRange(fines(3) - fines(2), 365 * 70, 366 * 70)
+                              End If
                           End Sub)
             End Sub)
     End Sub
@@ -295,6 +297,7 @@ Public Class FlatBillingTests
                               f.flat_tab.SelectedIndex = 1
                               f.rubjai_month.SelectedIndex = Now.Month - 1
                               f.rubjai_year.SelectedIndex = 1
+                              Assert.Equal(CStr(Now.Year + 542), f.rubjai_year.Text)
                               Dim pdfs = Printed(Sub() f.rubjai_printback_btn.PerformClick())
                               Assert.Equal(1, Pages(pdfs))
                               Dim text = Text_of(pdfs)

@@ -48,10 +48,10 @@ Public Class sell
     End Sub
 
     ''' <summary>
-    ''' Selecting a line copies its code into the text box, so the non-empty check before Enter
+    ''' Clicking a line copies its code into the text box, so the non-empty check before Enter
     ''' passes. It also remembers the row index for Process_del.
     ''' </summary>
-    Private Sub List1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List1.SelectedIndexChanged
+    Private Sub List1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List1.Click
         Me.sell_code_txt.Text = Me.List1.SelectedValue
         sell_code_txt.Focus()
         sell_code_txt.SelectAll()
@@ -206,7 +206,7 @@ Public Class sell
         Process_restart()
     End Sub
 
-    Private Sub sell_add_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sell_add_btn.Click
+    Private Sub sell_add_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sell_add_btn.Click, menu_addlist.Click
         ' Unlike Enter, the button adds only when no list line is armed for deletion and no delete
         ' has just happened.
         If sell_event_now = "" And Me.sell_code_txt.Text <> "" Then Process_Add()
@@ -216,7 +216,7 @@ Public Class sell
         End If
     End Sub
 
-    Private Sub sell_del_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sell_del_btn.Click
+    Private Sub sell_del_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sell_del_btn.Click, menu_dellist.Click
         If Not (Me.sell_code_txt.Text = "") Then
             Process_del()
         Else
@@ -232,6 +232,7 @@ Public Class sell
     Private Sub Process_prt()
         Dim i, j
         If cnt <> 0 Then
+            RemoveHandler prtDoc.PrintPage, AddressOf StringToPrint_Print
             AddHandler prtDoc.PrintPage, AddressOf StringToPrint_Print
 
             Dim tmparray(Me.Ds_sell1.Tables("stock").Rows.Count) As String
@@ -475,11 +476,12 @@ Public Class sell
     End Sub
 
     ''' <summary>
-    ''' A printer counts as missing only when the default printer name equals this literal.
+    ''' A printer counts as missing when the default printer name is this literal (Windows) or
+    ''' empty (Mono).
     ''' </summary>
     Private Function IsInstallPrinter() As Boolean
         IsInstallPrinter = False
-        If prtDoc.PrinterSettings.PrinterName = "<no default printer>" Then
+        If prtDoc.PrinterSettings.PrinterName = "<no default printer>" Or prtDoc.PrinterSettings.PrinterName = "" Then
             IsInstallPrinter = False
         Else
             IsInstallPrinter = True

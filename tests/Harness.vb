@@ -65,7 +65,7 @@ Module Harness
     End Sub
 
     Private Sub Answer_dialogs(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Union(answering.Keys).ToList()
             If Not f.Modal OrElse Not f.Visible Then
                 answering.Remove(f)
             ElseIf f.GetType().Name = "MessageBoxForm" Then
@@ -158,7 +158,7 @@ Module Harness
         Wait(100)
         item.PerformClick()
         Wait(100)
-        Return xmain_start.MdiChildren.Last()
+        Return If(xmain_start.MdiChildren.LastOrDefault(), Application.OpenForms(Application.OpenForms.Count - 1))
     End Function
 
     ''' <summary>The PDF files that the job printed on the PDF printer of stubs/printer.sh, once
@@ -186,7 +186,7 @@ Module Harness
     End Function
 
     Public Function Shell_output(command As String, arguments As String) As String
-        Dim p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
         Dim text = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return text

@@ -246,7 +246,7 @@ Module Harness
     End Function
 
     Public Function Shell_output(command As String, arguments As String) As String
-        Dim p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
         Dim text = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return text

@@ -17,8 +17,8 @@ Partial Public Class flat
     Private Function IsInstallPrinter() As Boolean
         IsInstallPrinter = False
         ' PrinterSettings reports this exact text as the printer name when Windows has no default
-        ' printer, so any other name counts as installed.
-        If prtDoc.PrinterSettings.PrinterName = "<no default printer>" Then
+        ' printer, and an empty name under Mono, so any other name counts as installed.
+        If prtDoc.PrinterSettings.PrinterName = "<no default printer>" Or prtDoc.PrinterSettings.PrinterName = "" Then
             IsInstallPrinter = False
         Else
             IsInstallPrinter = True

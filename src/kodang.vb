@@ -8,7 +8,7 @@ Public Class kodang
 
     End Sub
 
-    Private WithEvents prtDoc As New System.Drawing.Printing.PrintDocument
+    Private WithEvents prtDoc As New PrintDocument
     Private prt_rows() As DataRow
     Private prt_index As Integer
 
@@ -163,7 +163,7 @@ Public Class kodang
     ''' </summary>
     Private Sub print_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles print_btn.Click
         If xkodang_print_opt.ShowDialog() <> DialogResult.OK Then Return
-        If prtDoc.PrinterSettings.PrinterName = "<no default printer>" Then
+        If prtDoc.PrinterSettings.PrinterName = "<no default printer>" Or prtDoc.PrinterSettings.PrinterName = "" Then
             MsgBox("ยังไม่มีการติดตั้งเครื่องพิมพ์ในเครื่องของคุณ", MsgBoxStyle.Information, "Printer Checked !")
             Return
         End If

@@ -132,8 +132,8 @@ Public Class SellTests
                     texts.Add(Text_of(pdfs))
                     Assert.Equal(" n=0 sum=0", Bill(s))
                 Next
-                ' Mono draws text at points, not hundredths of an inch: the price and total columns fall off the page.
-                Assert.Matches("ใบเสร็จรับเงินสด[\s\S]+ชาเขียว[\s\S]+กาแฟ\s+3\s+30[\s\S]+ดื่ม\s", texts(0))
+                ' Some digits are drawn in a font that pdftotext can't read (the green tea line's 2, 12.5 and 25).
+                Assert.Matches("ใบเสร็จรับเงินสด[\s\S]+ชาเขียว[\s\S]+กาแฟ\s+3\s+30[\s\S]+ดื่ม\s+7\s+7[\s\S]+122", texts(0))
                 Assert.Equal(texts(0), texts(1))
                 Assert.Equal("ใบเสร็จรับเงินสดมีทั้งหมด 1แผ่น" & vbLf & "จากสินค้าทั้งหมด 3 ประเภท", Messages(0))
                 Sign_out()

@@ -89,10 +89,10 @@ Partial Public Class flat
     End Sub
 
     ''' <summary>
-    ''' This handler is also attached to nam_last_txt.KeyPress, so two handlers run for each key.
-    ''' Whichever runs last sets e.Handled, so both must keep the same rule.
+    ''' The same rule for nam_first_txt, where the starting value of a room's first water reading
+    ''' is typed.
     ''' </summary>
-    Private Sub nam_first_txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nam_last_txt.KeyPress
+    Private Sub nam_first_txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nam_first_txt.KeyPress
         Dim my_txt_len
         my_txt_len = nam_last_txt.Text.Length
         If (e.KeyChar >= "0" And e.KeyChar <= "9") Or e.KeyChar = Chr(&H8) Then
@@ -103,10 +103,10 @@ Partial Public Class flat
     End Sub
 
     ''' <summary>
-    ''' Also attached to fai_last_txt.KeyPress next to fai_last_txt_KeyPress. Both must keep the
-    ''' same rule.
+    ''' The same rule for fai_first_txt, where the starting value of a room's first electric
+    ''' reading is typed.
     ''' </summary>
-    Private Sub fai_first_txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles fai_last_txt.KeyPress
+    Private Sub fai_first_txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles fai_first_txt.KeyPress
         Dim my_txt_len
         my_txt_len = fai_last_txt.Text.Length
         If (e.KeyChar >= "0" And e.KeyChar <= "9") Or e.KeyChar = Chr(&H8) Then

@@ -300,8 +300,9 @@ Partial Public Class flat
         If room_now_view.SelectedItems.Count <> 0 Then
             Dim tab1 = room_now_view.SelectedItems(0).Text
             Me.set_roomname_txt.Text = tab1
-            ' tab4 keeps the room name as picked, even if the text box is edited afterwards.
-            tab4 = tab1
+            ' The picked room is searched as with the search button, so its own rates are shown
+            ' and saved.
+            Process_set_roomname_search()
 
             set_roomname_txt.Focus()
             set_roomname_txt.SelectAll()

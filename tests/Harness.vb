@@ -65,6 +65,10 @@ Module Harness
     End Sub
 
     Private Sub Answer_dialogs(sender As Object, e As EventArgs)
+        ' Mono drops a closed dialog from OpenForms; shown again (a shared dialog), it is new.
+        For Each gone In answering.Keys.Except(Application.OpenForms.Cast(Of Form)()).ToList()
+            answering.Remove(gone)
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible Then
                 answering.Remove(f)

@@ -1,14 +1,5 @@
 Public Class AccountTests
 
-    ''' <summary>Types into a box key by key: a key that the box's KeyPress refuses is not typed.</summary>
-    Private Shared Sub Type_in(box As Control, text As String)
-        For Each ch In text
-            Dim e As New KeyPressEventArgs(ch)
-            SellTests.Raise(box, "OnKeyPress", e)
-            If Not e.Handled Then box.Text &= ch
-        Next
-    End Sub
-
     Private Shared Function Open_manage() As account_manage
         Sign_in("admin", "admin")
         Return CType(Open_from_menu(xmain_start.menu_user_manage), account_manage)
@@ -17,8 +8,8 @@ Public Class AccountTests
     Private Shared Sub Fill(m As account_manage, ParamArray values() As String)
         Dim boxes = {m.user_txt_fix, m.pass_txt_fix, m.name_txt_fix, m.lastname_txt_fix}
         For i = 0 To 3
-            Type_in(boxes(i), values(i))
-            SellTests.Raise(boxes(i), "OnLeave", EventArgs.Empty)
+            Type_text(boxes(i), values(i))
+            Raise(boxes(i), "OnLeave", EventArgs.Empty)
         Next
         m.type_usr_fix.SelectedValue = values(4)
     End Sub
@@ -49,10 +40,10 @@ Public Class AccountTests
                 Fill(m, "a'b""c|d~e$f&g^h%i#j`k.l,m?n@o*p", "x'y.z", "O'Neil ""Jo"" .*", "d'x", "flat")
                 Assert.Equal({"ABCDEFGHIJKLMNOP", "XYZ", "O'NEIL ""JO"" ", "D'X"}, {m.user_txt_fix.Text, m.pass_txt_fix.Text, m.name_txt_fix.Text, m.lastname_txt_fix.Text})
                 m.lastname_txt_fix.Text = ""
-                SellTests.Raise(m.type_usr_fix, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Raise(m.type_usr_fix, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                 Assert.Empty(Messages)
                 m.lastname_txt_fix.Text = "D'X"
-                SellTests.Raise(m.type_usr_fix, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Raise(m.type_usr_fix, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                 Assert.Equal({"เพิ่มชื่อบัญชีผู้ใช้เรียบร้อยแล้ว"}, Messages)
                 Assert.Equal("ABCDEFGHIJKLMNOP XYZ O'NEIL ""JO""  D'X flat", String.Join(" ", Query("SELECT * FROM account WHERE type_usr='flat'").Rows(0).ItemArray))
                 SellTests.Sign_out()
@@ -65,7 +56,7 @@ Public Class AccountTests
                 Execute("INSERT INTO account VALUES ('CLERK', 'PW1', 'SOMSRI', 'DEE', 'sell')")
                 Dim m = Open_manage()
                 m.lock_user_txt.Text = "clerk"
-                SellTests.Raise(m.lock_user_txt, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Raise(m.lock_user_txt, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                 m.lock_user_txt.Text = "NOBODY"
                 m.lock_user_btn.PerformClick()
                 Assert.Equal("CLERK PW1 SOMSRI DEE locked", String.Join(" ", Query("SELECT * FROM account WHERE username_DB='CLERK'").Rows(0).ItemArray))

@@ -2,20 +2,10 @@
 ' Dates are the program's: CStr(Now.Date) under th-TH is d/M/yyyy in the Buddhist era.
 Public Class FlatBillingTests
 
-    ' Signs in, opens the flat form from the main menu (here a window of its own: with no window
-    ' manager Form.ActiveForm, its MDI parent, is Nothing), runs the test, then closes it.
+    ' Signs in and runs the test on the flat form opened from the main menu.
     Private Sub With_flat(test As Action(Of flat))
-        Dim screen = Sign_in("admin", "admin")
-        xmain_start.menu_flat.PerformClick()
-        Wait(100)
-        Dim f = Application.OpenForms.OfType(Of flat)().Last()
-        Try
-            test(f)
-        Finally
-            f.Close()
-            xmain_start.menu_signout.PerformClick()
-            screen.Close()
-        End Try
+        Sign_in("admin", "admin")
+        test(CType(Open_from_menu(xmain_start.menu_flat), flat))
     End Sub
 
     ' A room as move-in writes it (rent 3000 + room number), with a water reading 100 -> 120
@@ -126,7 +116,7 @@ Public Class FlatBillingTests
                                             "P1|101|" & data_mount(this(1) - 1) & " " & this(2) & "|ยังไม่ได้ชำระ|-"}, rows)
                               ' Choosing a row puts its code into the payment box.
                               f.bainee_view_list.Items(0).Selected = True
-                              GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.bainee_view_list, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                              Mouse_up(f.bainee_view_list)
                               Assert.Equal("P2", f.bainee_paid_ID_txt.Text)
                           End Sub)
             End Sub)

@@ -3,27 +3,17 @@
 Public Class FlatRoomsTests
 
     Private Shared ReadOnly Today As String = CStr(Now.Date)
-    Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
-    ''' <summary>Sets the data up, signs in, opens the flat form from the menu on a tab, runs the
-    ''' body, then closes the form and signs out.</summary>
+    ''' <summary>Sets the data up, signs in, opens the flat form from the menu on a tab and runs
+    ''' the body.</summary>
     Private Shared Sub With_flat(data As Action, tab As Integer, body As Action(Of flat))
         Run(Sub()
                 data()
-                Dim screen = Sign_in("admin", "admin")
-                ' Under Xvfb no form is active, so event_page_open gives the form no MDI parent.
-                xmain_start.menu_flat.PerformClick()
-                Wait(100)
-                Dim f = Application.OpenForms.OfType(Of flat)().Single()
-                Try
-                    f.flat_tab.SelectedIndex = tab
-                    Wait(50)
-                    body(f)
-                Finally
-                    f.Close()
-                    xmain_start.menu_signout.PerformClick()
-                    screen.Close()
-                End Try
+                Sign_in("admin", "admin")
+                Dim f = CType(Open_from_menu(xmain_start.menu_flat), flat)
+                f.flat_tab.SelectedIndex = tab
+                Wait(50)
+                body(f)
             End Sub)
     End Sub
 
@@ -49,7 +39,7 @@ Public Class FlatRoomsTests
 
     ''' <summary>A user's click: the control's own OnClick (a check box toggles itself first).</summary>
     Private Shared Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", Any).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnClick", EventArgs.Empty)
         Wait(20)
     End Sub
 
@@ -58,7 +48,7 @@ Public Class FlatRoomsTests
         For Each i As ListViewItem In list.Items
             i.Selected = (i.Text = text)
         Next
-        GetType(Control).GetMethod("OnMouseUp", Any).Invoke(list, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Mouse_up(list)
         Wait(20)
     End Sub
 
@@ -68,7 +58,7 @@ Public Class FlatRoomsTests
         box.SelectAll()
         For Each k In keys
             Dim e As New KeyPressEventArgs(k)
-            GetType(Control).GetMethod("OnKeyPress", Any).Invoke(box, {e})
+            Raise(box, "OnKeyPress", e)
             If Not e.Handled Then box.SelectedText = k
         Next
     End Sub

@@ -201,7 +201,7 @@ Module Harness
 
     ''' <summary>Raises a control's event as the user's key or mouse does (its protected On... method).</summary>
     Public Sub Raise(c As Control, on_method As String, args As EventArgs)
-        c.GetType().GetMethod(on_method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {args})
+        GetType(Control).GetMethod(on_method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {args})
     End Sub
 
     Public Sub Key_down(c As Control, key As Keys)

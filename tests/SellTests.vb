@@ -1,10 +1,5 @@
 Public Class SellTests
 
-    ''' <summary>Raises a control's event as the user's key or click does (OnKeyDown, OnClick...).</summary>
-    Friend Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     ''' <summary>Signs out and closes the windows that a test opened.</summary>
     Friend Shared Sub Sign_out()
         xmain_start.menu_signout.PerformClick()

@@ -84,7 +84,7 @@ Public Class UpdateTests
                                                 Else
                                                     Dim product = products.Dequeue()
                                                     u.list_input.SelectedIndex = 0
-                                                    GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(u.list_input, {EventArgs.Empty})
+                                                    Raise(u.list_input, "OnClick", EventArgs.Empty)
                                                     u.edit_name_txt.Text = product(0)
                                                     u.edit_detail_txt.Text = product(1)
                                                     u.edit_value_txt.Text = product(2)

@@ -92,21 +92,22 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
-    Public Sub Printing_the_holdings_prints_the_rows_the_option_chooses_and_nothing_on_cancel()
+    Public Sub Printing_the_holdings_prints_the_rows_the_option_chooses_the_same_again_and_nothing_on_cancel()
         Run(Sub()
                 Execute("INSERT INTO kodang_amount VALUES ('A1', '5'), ('B2', '0'), ('C3', '2')")
                 Dim f = Open_kodang()
-                For Each choice In {xkodang_print_opt.opt_print1, xkodang_print_opt.opt_print2, xkodang_print_opt.opt_print3}
+                For Each choice In {xkodang_print_opt.opt_print1, xkodang_print_opt.opt_print2, xkodang_print_opt.opt_print3, xkodang_print_opt.opt_print3}
                     On_dialog(Function(d)
                                   Raise(choice, "OnClick", EventArgs.Empty)
                                   xkodang_print_opt.opt_print_btn.PerformClick()
                                   Return True
                               End Function)
                 Next
-                Dim text = {Text_of(Printed(AddressOf f.print_btn.PerformClick)), Text_of(Printed(AddressOf f.print_btn.PerformClick)), Text_of(Printed(AddressOf f.print_btn.PerformClick))}
+                Dim text = Enumerable.Range(0, 4).Select(Function(n) Text_of(Printed(AddressOf f.print_btn.PerformClick))).ToArray()
                 Assert.Equal({"A1", "C3"}, {"A1", "B2", "C3"}.Where(Function(c) text(0).Contains(c)))
                 Assert.Equal({"B2"}, {"A1", "B2", "C3"}.Where(Function(c) text(1).Contains(c)))
                 Assert.Equal({"A1", "B2", "C3"}, {"A1", "B2", "C3"}.Where(Function(c) text(2).Contains(c)))
+                Assert.Equal(text(2), text(3))
                 Assert.Empty(Printed(AddressOf f.print_btn.PerformClick))
             End Sub)
     End Sub

@@ -199,6 +199,11 @@ Module Harness
         Return Application.OpenForms.Cast(Of Form)().Except(before).Single()
     End Function
 
+    ''' <summary>The rows of a list view, their columns joined by "|".</summary>
+    Public Function Shown(view As ListView) As String()
+        Return view.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray()
+    End Function
+
     ''' <summary>Raises a control's event as the user's key or mouse does (its protected On... method).</summary>
     Public Sub Raise(c As Control, on_method As String, args As EventArgs)
         GetType(Control).GetMethod(on_method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {args})

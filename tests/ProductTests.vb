@@ -7,10 +7,6 @@ Public Class ProductTests
         Return CType(Open_from_menu(xmain_start.menu_list), list)
     End Function
 
-    Private Shared Function Shown(view As ListView) As String()
-        Return view.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray()
-    End Function
-
     <Fact>
     Public Sub The_list_shows_the_products_that_are_not_deleted()
         Run(Sub()

@@ -68,31 +68,22 @@ Public Class UpdateTests
                 Execute("INSERT INTO stock VALUES ('A1', 'SOAP', 10, 'BAR', 'n')")
                 Execute("INSERT INTO kodang_amount VALUES ('A1', '5'), ('B2', '3'), ('C3', '7')")
                 Execute_on("update1_0.mdb", "INSERT INTO condition_update VALUES ('1_0', 1)")
-                Dim products As New Queue(Of String())({({"SHAMPOO", "BOTTLE", "25"}), ({"BRUSH", "SOFT", "40"})})
                 Dim listed As String() = Nothing
-                Dim busy = False
-                ' A message box must not open inside this handler (the harness's timer answers it, and
-                ' this handler runs in that timer's tick): each click is posted to the form instead.
+                ' Save with no code chosen first, then each listed code named in turn; naming the
+                ' last one moves the marker and closes the form.
                 On_dialog(Function(f)
                               Dim u = DirectCast(f, update_version)
-                              If busy Then Return False
-                              If listed IsNot Nothing AndAlso products.Count = 0 Then u.DialogResult = DialogResult.Cancel : Return True
-                              busy = True
-                              u.BeginInvoke(Sub()
-                                                If listed Is Nothing Then
-                                                    listed = u.list_input.Items.Cast(Of Object).Select(Function(i) u.list_input.GetItemText(i)).ToArray()
-                                                Else
-                                                    Dim product = products.Dequeue()
-                                                    u.list_input.SelectedIndex = 0
-                                                    Raise(u.list_input, "OnClick", EventArgs.Empty)
-                                                    u.edit_name_txt.Text = product(0)
-                                                    u.edit_detail_txt.Text = product(1)
-                                                    u.edit_value_txt.Text = product(2)
-                                                End If
-                                                u.edit_btn.PerformClick()
-                                                busy = False
-                                            End Sub)
-                              Return False
+                              listed = u.list_input.Items.Cast(Of Object).Select(Function(i) u.list_input.GetItemText(i)).ToArray()
+                              u.edit_btn.PerformClick()
+                              For Each product In {({"SHAMPOO", "BOTTLE", "25"}), ({"BRUSH", "SOFT", "40"})}
+                                  u.list_input.SelectedIndex = 0
+                                  Raise(u.list_input, "OnClick", EventArgs.Empty)
+                                  u.edit_name_txt.Text = product(0)
+                                  u.edit_detail_txt.Text = product(1)
+                                  u.edit_value_txt.Text = product(2)
+                                  u.edit_btn.PerformClick()
+                              Next
+                              Return True
                           End Function)
                 Assert.True(login.Process_chk_update())
 

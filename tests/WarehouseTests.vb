@@ -18,10 +18,6 @@ Public Class WarehouseTests
         Return Query(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
     End Function
 
-    Private Shared Function Shown(view As ListView) As String()
-        Return view.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray()
-    End Function
-
     <Fact>
     Public Sub Goods_in_saves_one_document_and_raises_the_holdings()
         Run(Sub()

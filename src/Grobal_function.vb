@@ -610,9 +610,8 @@ Module Grobal_function
 
     End Sub
     Private Function create_backup_name(ByVal backupDB_name As String, ByVal Count As String) As String
-        ' The first "." in the whole path is taken as the extension separator, so the path must
-        ' contain no other dot.
-        Dim backupDB_name_p1 As String() = backupDB_name.Split(".")
+        ' The last "." in the path is taken as the extension separator, so folders may hold dots.
+        Dim backupDB_name_p1 As String() = {backupDB_name.Remove(backupDB_name.LastIndexOf(".")), backupDB_name.Substring(backupDB_name.LastIndexOf(".") + 1)}
         Dim backupDB_name_backup_folder As String()
         backupDB_name_backup_folder = (backupDB_name_p1(0)).Split("\")
 

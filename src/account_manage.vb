@@ -19,6 +19,7 @@ Partial Public Class account_manage
         Me.Ds1.type_usr_fix_tb.Addtype_usr_fix_tbRow("ผู้ดูแลสินค้าในโกดัง", "kodang")
         Me.Ds1.type_usr_fix_tb.Addtype_usr_fix_tbRow("ผู้ดูแลระบบ", "admin")
         Me.Ds1.type_usr_fix_tb.Addtype_usr_fix_tbRow("ผู้ดูแลแฟลต", "flat")
+        Me.type_usr_fix.SelectedIndex = 0
 
         Windows.Forms.Cursor.Current = Cursors.Default
     End Sub

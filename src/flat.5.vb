@@ -67,6 +67,9 @@ Partial Public Class flat
         For i = 0 To data_mount.Length - 2
             Ds_flat_rubjai_tmp.month_tb.Addmonth_tbRow(data_mount(i), i + 1)
         Next
+        ' The first month and year shown are the ones chosen.
+        rubjai_month.SelectedIndex = 0
+        If rubjai_year.Items.Count <> 0 Then rubjai_year.SelectedIndex = 0
 
         ' The one-letter codes b to e are the stored values; the Thai labels are only for display.
         Ds_flat_rubjai_tmp.inputoutput_type_tb.Addinputoutput_type_tbRow("ผู้เช่าห้องทั่วไป", "b")

@@ -11,14 +11,15 @@ Public Class AccountTests
             Type_text(boxes(i), values(i))
             Raise(boxes(i), "OnLeave", EventArgs.Empty)
         Next
-        m.type_usr_fix.SelectedValue = values(4)
+        ' With no type given, the type stays as the box shows it.
+        If values.Length > 4 Then m.type_usr_fix.SelectedValue = values(4)
     End Sub
 
     <Fact>
     Public Sub An_added_account_signs_in_with_the_menus_of_its_type_and_a_taken_name_is_refused()
         Run(Sub()
                 Dim m = Open_manage()
-                Fill(m, "clerk", "pw1", "somsri", "dee", "sell")
+                Fill(m, "clerk", "pw1", "somsri", "dee")
                 m.add_btn.PerformClick()
                 Fill(m, "Clerk", "other", "b", "c", "admin")
                 m.add_btn.PerformClick()

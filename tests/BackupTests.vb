@@ -3,7 +3,7 @@ Public Class BackupTests
     Private Shared ReadOnly Today As String = Now.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)
 
     Private Shared Function New_folder() As String
-        Dim target = Path.Combine(Path.GetTempPath(), "stockmn_backup_" & Guid.NewGuid().ToString("N"))
+        Dim target = Path.Combine(Path.GetTempPath(), "stockmn.backup_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(target)
         Return target
     End Function

@@ -287,6 +287,8 @@ Public Class FlatBillingTests
                 With_flat(Sub(f)
                               f.flat_tab.SelectedIndex = 1
                               f.rubjai_month.SelectedIndex = Now.Month - 1
+                              ' The year as shown, this year's, is the one chosen.
+                              Assert.Contains("3101", Text_of(Printed(Sub() f.rubjai_printback_btn.PerformClick())))
                               f.rubjai_year.SelectedIndex = 1
                               Assert.Equal(CStr(Now.Year + 542), f.rubjai_year.Text)
                               Dim pdfs = Printed(Sub() f.rubjai_printback_btn.PerformClick())

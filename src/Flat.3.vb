@@ -140,7 +140,7 @@ Partial Public Class flat
             With conn1
                 ' ConnectionString may only be set while the connection is closed. Each query here
                 ' opens conn1 for a single Fill and closes it straight after.
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 .ConnectionString = strConn
                 .Open()
 
@@ -149,9 +149,12 @@ Partial Public Class flat
             ' Only rooms with status b, c, d or e are listed as rooms whose meters can be
             ' recorded.
             strSQL = "SELECT * FROM room WHERE(status_DB='b' OR status_DB='c' OR status_DB='d' OR status_DB='e') ORDER BY room_number_DB"
-            adap1 = New OleDbDataAdapter(strSQL, conn1)
-            adap1.Fill(RoomDs, "room")
-            conn1.Close()
+            Try
+                adap1 = New OleDbDataAdapter(strSQL, conn1)
+                adap1.Fill(RoomDs, "room")
+            Finally
+                conn1.Close()
+            End Try
 
             ' ListView.Clear removes columns as well as items. The column is added again each time
             ' so it does not repeat across tab visits.

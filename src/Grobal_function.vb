@@ -54,15 +54,19 @@ Module Grobal_function
         If style = "b" Then
             Dim Font672_B As New System.Drawing.Font("Ms Sans serif", size, System.Drawing.FontStyle.Bold)
             g.DrawString(PrintString, Font672_B, Brushes.Black, Pos672)
+            Font672_B.Dispose()
         ElseIf style = "i" Then
             Dim Font672_I As New System.Drawing.Font("Ms Sans serif", size, System.Drawing.FontStyle.Italic)
             g.DrawString(PrintString, Font672_I, Brushes.Black, Pos672)
+            Font672_I.Dispose()
         ElseIf style = "u" Then
             Dim Font672_U As New System.Drawing.Font("Ms Sans serif", size, System.Drawing.FontStyle.Underline)
             g.DrawString(PrintString, Font672_U, Brushes.Black, Pos672)
+            Font672_U.Dispose()
         Else
             Dim Font672_R As New System.Drawing.Font("Ms Sans serif", size, System.Drawing.FontStyle.Regular)
             g.DrawString(PrintString, Font672_R, Brushes.Black, Pos672)
+            Font672_R.Dispose()
         End If
 
     End Sub
@@ -175,6 +179,7 @@ Module Grobal_function
         Chares39(43) = "%"
 
         Dim x_move As Object = x_pos
+        Dim barPen As New Pen(Color.Black)
 
         Dim eLine As Object
         Dim eChar As Object
@@ -193,7 +198,7 @@ Module Grobal_function
                 For eLine = 0 To Code39(39).Length - 1
                     If Code39(39).Substring(eLine, 1) = "1" Then
                         For ePos = 0 To dw - 1
-                            g.DrawLine(New Pen(Color.Black), x_move + ePos, y_pos, x_move + ePos, y_pos + dh)
+                            g.DrawLine(barPen, x_move + ePos, y_pos, x_move + ePos, y_pos + dh)
                         Next
                     End If
                     x_move += dw
@@ -216,7 +221,7 @@ Module Grobal_function
             For eLine = 0 To Code39(varcode).Length - 1
                 If Code39(varcode).Substring(eLine, 1) = "1" Then
                     For ePos = 0 To dw - 1
-                        g.DrawLine(New Pen(Color.Black), x_move + ePos, y_pos, x_move + ePos, y_pos + dh)
+                        g.DrawLine(barPen, x_move + ePos, y_pos, x_move + ePos, y_pos + dh)
                     Next
                 End If
                 x_move += dw
@@ -228,7 +233,7 @@ Module Grobal_function
                 For eLine = 0 To Code39(39).Length - 1
                     If Code39(39).Substring(eLine, 1) = "1" Then
                         For ePos = 0 To dw - 1
-                            g.DrawLine(New Pen(Color.Black), x_move + ePos, y_pos, x_move + ePos, y_pos + dh)
+                            g.DrawLine(barPen, x_move + ePos, y_pos, x_move + ePos, y_pos + dh)
                         Next
                     End If
                     x_move += dw
@@ -239,7 +244,12 @@ Module Grobal_function
         Next
 
         'Drawing string value of bar code
-        g.DrawString(bc_str.ToUpper, New Font("arial black", 9, FontStyle.Regular), New HatchBrush(HatchStyle.Cross, Color.Black), x_pos + CInt((x_move - x_pos - (bc_str.Length * 10)) / 2), y_pos + dh + 0)
+        Dim bcFont As New Font("arial black", 9, FontStyle.Regular)
+        Dim bcBrush As New HatchBrush(HatchStyle.Cross, Color.Black)
+        g.DrawString(bc_str.ToUpper, bcFont, bcBrush, x_pos + CInt((x_move - x_pos - (bc_str.Length * 10)) / 2), y_pos + dh + 0)
+        bcFont.Dispose()
+        bcBrush.Dispose()
+        barPen.Dispose()
 
         bmp.Dispose()
 
@@ -270,6 +280,7 @@ Module Grobal_function
             Dim sql As String
             ' All four warehouse tables are emptied on one connection, and each DELETE commits as
             ' it runs.
+            Try
             sql = "DELETE * FROM kodang_amount"
             cmd = New OleDbCommand(sql, chk_conn)
             cmd.ExecuteNonQuery()
@@ -286,7 +297,9 @@ Module Grobal_function
             cmd = New OleDbCommand(sql, chk_conn)
             cmd.ExecuteNonQuery()
 
-            chk_conn.Close()
+            Finally
+                chk_conn.Close()
+            End Try
             MsgBox("ข้อมูลสินค้าในโกดังทั้งหมดถูกลบเรียบร้อยแล้ว", MsgBoxStyle.Information, "รีเซ็ตข้อมูล")
 
         End If

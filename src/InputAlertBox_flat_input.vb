@@ -60,7 +60,7 @@ Public Class InputAlertBox_flat_input
 
         Dim num_of_day_in_month, num_of_day_actual_use, rental_set As Object
         'find the number of day in month from now
-        Dim str_sp As Object = CStr(Now.Date).Split("/")
+        Dim str_sp As Object = Now.Date.ToString("d'/'M'/'yyyy").Split("/")
 
         ' The split parts are used as day, month, year in that order. The month index is one less
         ' than the month number.

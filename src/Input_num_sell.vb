@@ -18,7 +18,7 @@ Public Class Input_num_sell
         ' Only digits and backspace get through, and a leading zero is refused, so the quantity
         ' can never begin with 0.
         If (e.KeyChar >= "0" And e.KeyChar <= "9") Or e.KeyChar = vbBack Then
-            If txt1.TextLength = 0 And e.KeyChar = "0" Then
+            If txt1.SelectionStart = 0 And e.KeyChar = "0" Then
                 e.Handled = True
             Else
                 e.Handled = False

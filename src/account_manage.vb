@@ -50,7 +50,7 @@ Partial Public Class account_manage
             add_usr_query = "INSERT INTO account (username_DB,password_DB,name_usr,lastname_usr,type_usr) VALUES (?,?,?,?,?)"
 
             With Me.conn5
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 .ConnectionString = strConn
                 .Open()
             End With
@@ -78,6 +78,8 @@ Partial Public Class account_manage
                 user_txt_fix.Focus()
                 user_txt_fix.SelectAll()
                 conn5.Close()
+            Else
+                MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
         Finally
             conn5.Close()
@@ -192,8 +194,9 @@ Partial Public Class account_manage
         lock_user_txt.Text = UCase(lock_user_txt.Text)
     End Sub
     Private Sub Process_lock_user()
+        Try
         With Me.conn5
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn
             .Open()
         End With
@@ -205,7 +208,7 @@ Partial Public Class account_manage
         If Not Ds1.Tables("account").Rows.Count = 0 Then
 
             With Me.conn5
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 .ConnectionString = strConn
                 .Open()
             End With
@@ -232,6 +235,11 @@ Partial Public Class account_manage
 
         conn5.Close()
 
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, "ข้อผิดพลาด")
+        Finally
+            conn5.Close()
+        End Try
     End Sub
     Private Sub lock_user_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lock_user_btn.Click
         Process_lock_user()

@@ -17,7 +17,7 @@ Partial Public Class flat
             Dim cmd1 As OleDbCommand, add_query As Object
             Try
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn : .Open()
                 End With
                 add_query = "INSERT INTO unit_water (" & unit_water_cols & ") VALUES (?,?,?,?,?,?)"
@@ -37,9 +37,9 @@ Partial Public Class flat
                 cmd1.ExecuteNonQuery()
 
             Catch
-                ' On error 5 the method leaves before the reload, so the grid and the save button
+                ' On an error the method leaves before the reload, so the grid and the save button
                 ' stay as they were.
-                If Err.Number = 5 Then
+                If Err.Number <> 0 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
@@ -54,22 +54,23 @@ Partial Public Class flat
             Dim cmd2 As OleDbCommand, enter_row As Object, add_query As Object
             Try
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn : .Open()
                 End With
+                Dim tr As OleDbTransaction = conn1.BeginTransaction()
                 ' Edit always targets the last row of the loaded unit_water table, taken as the
                 ' latest reading, so that table must have at least one row.
                 enter_row = ds_namfai.Tables("unit_water").Rows.Count - 1
                 ' Editing deletes the latest row and inserts it again with the same code, room and
                 ' date, so only the two meter readings change.
                 add_query = "DELETE * FROM unit_water WHERE (index_DB=?)"
-                cmd2 = New OleDbCommand(add_query, conn1)
+                cmd2 = New OleDbCommand(add_query, conn1, tr)
                 cmd2.Parameters.AddWithValue("@index", ds_namfai.Tables("unit_water").Rows(enter_row).Item("index_DB") & "")
                 cmd2.ExecuteNonQuery()
                 'insert data
                 add_query = "INSERT INTO unit_water (" & unit_water_cols & ") VALUES (?,?,?,?,?,?)"
                 Dim cmd1 As OleDbCommand
-                cmd1 = New OleDbCommand(add_query, conn1)
+                cmd1 = New OleDbCommand(add_query, conn1, tr)
                 ' Reusing the old code keeps the bill record referring to the same reading.
                 cmd1.Parameters.AddWithValue("@p1", ds_namfai.Tables("unit_water").Rows(enter_row).Item("index_DB") & "")
                 cmd1.Parameters.AddWithValue("@p2", ds_namfai.Tables("unit_water").Rows(enter_row).Item("room_number_DB") & "")
@@ -80,9 +81,10 @@ Partial Public Class flat
                 ' its place in date order.
                 cmd1.Parameters.AddWithValue("@p6", Grobal_function.Convert_for_compare_date(ds_namfai.Tables("unit_water").Rows(enter_row).Item("date_DB")))
                 cmd1.ExecuteNonQuery()
+                tr.Commit()
 
             Catch
-                If Err.Number = 5 Then
+                If Err.Number <> 0 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
@@ -113,7 +115,7 @@ Partial Public Class flat
             Dim cmd1 As OleDbCommand, add_query As Object
             Try
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn : .Open()
                 End With
                 add_query = "INSERT INTO unit_electric (" & unit_electric_cols & ") VALUES (?,?,?,?,?,?)"
@@ -127,7 +129,7 @@ Partial Public Class flat
                 cmd1.ExecuteNonQuery()
 
             Catch
-                If Err.Number = 5 Then
+                If Err.Number <> 0 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
@@ -142,20 +144,21 @@ Partial Public Class flat
             Dim cmd2 As OleDbCommand, enter_row As Object, add_query As Object
             Try
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn : .Open()
                 End With
+                Dim tr As OleDbTransaction = conn1.BeginTransaction()
                 ' Same rule as water: the last loaded unit_electric row must exist and is the one
                 ' replaced.
                 enter_row = ds_namfai.Tables("unit_electric").Rows.Count - 1
                 add_query = "DELETE * FROM unit_electric WHERE (index_DB=?)"
-                cmd2 = New OleDbCommand(add_query, conn1)
+                cmd2 = New OleDbCommand(add_query, conn1, tr)
                 cmd2.Parameters.AddWithValue("@index", ds_namfai.Tables("unit_electric").Rows(enter_row).Item("index_DB") & "")
                 cmd2.ExecuteNonQuery()
                 'insert data
                 add_query = "INSERT INTO unit_electric (" & unit_electric_cols & ") VALUES (?,?,?,?,?,?)"
                 Dim cmd1 As OleDbCommand
-                cmd1 = New OleDbCommand(add_query, conn1)
+                cmd1 = New OleDbCommand(add_query, conn1, tr)
                 cmd1.Parameters.AddWithValue("@p1", ds_namfai.Tables("unit_electric").Rows(enter_row).Item("index_DB") & "")
                 cmd1.Parameters.AddWithValue("@p2", ds_namfai.Tables("unit_electric").Rows(enter_row).Item("room_number_DB") & "")
                 cmd1.Parameters.AddWithValue("@p3", CStr(CInt(fai_first_txt.Text)))
@@ -163,9 +166,10 @@ Partial Public Class flat
                 cmd1.Parameters.AddWithValue("@p5", ds_namfai.Tables("unit_electric").Rows(enter_row).Item("date_DB") & "")
                 cmd1.Parameters.AddWithValue("@p6", Grobal_function.Convert_for_compare_date(ds_namfai.Tables("unit_electric").Rows(enter_row).Item("date_DB")))
                 cmd1.ExecuteNonQuery()
+                tr.Commit()
 
             Catch
-                If Err.Number = 5 Then
+                If Err.Number <> 0 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
@@ -199,15 +203,21 @@ Partial Public Class flat
         End If
         Dim ds_bainee_search As New DataSet, new_ As Object, i As Object
         Cursor.Current = Cursors.WaitCursor
-        With conn1
-            If .State = ConnectionState.Connecting Then .Close()
-            .ConnectionString = strConn : .Open()
-        End With
-        ds_bainee_search.Clear()
-        adap1 = New OleDbDataAdapter("SELECT * FROM bai_nee WHERE (room_number_DB=?)", conn1)
-        adap1.SelectCommand.Parameters.AddWithValue("@room", bainee_search_room_number_txt.Text)
-        adap1.Fill(ds_bainee_search, "bai_nee")
-        conn1.Close()
+        Try
+            With conn1
+                If .State <> ConnectionState.Closed Then .Close()
+                .ConnectionString = strConn : .Open()
+            End With
+            ds_bainee_search.Clear()
+            adap1 = New OleDbDataAdapter("SELECT * FROM bai_nee WHERE (room_number_DB=?)", conn1)
+            adap1.SelectCommand.Parameters.AddWithValue("@room", bainee_search_room_number_txt.Text)
+            adap1.Fill(ds_bainee_search, "bai_nee")
+        Catch
+            Cursor.Current = Cursors.Default
+            Throw
+        Finally
+            conn1.Close()
+        End Try
 
         ' An unknown room number gets the invalid-room message even when the query found rows.
         If Is_room_valid(bainee_search_room_number_txt.Text) = True Then
@@ -256,19 +266,25 @@ Partial Public Class flat
         Dim create_date, paid_date
 
         Cursor.Current = Cursors.WaitCursor
-        With conn1
-            If .State = ConnectionState.Connecting Then .Close()
-            .ConnectionString = strConn : .Open()
-        End With
-        ' ds_bainee_open is kept between calls, so it is cleared to stop rows from an earlier bill
-        ' from staying at Rows(0).
-        ds_bainee_open.Clear()
-        adap1 = New OleDbDataAdapter("SELECT * FROM bai_nee WHERE (index_DB=?)", conn1)
-        ' The code is upper-cased first, so codes typed in lower case match codes stored in upper
-        ' case.
-        adap1.SelectCommand.Parameters.AddWithValue("@index", UCase(bainee_paid_ID_txt.Text))
-        adap1.Fill(ds_bainee_open, "bai_nee")
-        conn1.Close()
+        Try
+            With conn1
+                If .State <> ConnectionState.Closed Then .Close()
+                .ConnectionString = strConn : .Open()
+            End With
+            ' ds_bainee_open is kept between calls, so it is cleared to stop rows from an earlier bill
+            ' from staying at Rows(0).
+            ds_bainee_open.Clear()
+            adap1 = New OleDbDataAdapter("SELECT * FROM bai_nee WHERE (index_DB=?)", conn1)
+            ' The code is upper-cased first, so codes typed in lower case match codes stored in upper
+            ' case.
+            adap1.SelectCommand.Parameters.AddWithValue("@index", UCase(bainee_paid_ID_txt.Text))
+            adap1.Fill(ds_bainee_open, "bai_nee")
+        Catch
+            Cursor.Current = Cursors.Default
+            Throw
+        Finally
+            conn1.Close()
+        End Try
 
         If ds_bainee_open.Tables("bai_nee").Rows.Count <> 0 Then
             show_room_number.Text = "ห้อง " & ds_bainee_open.Tables("bai_nee").Rows(0).Item("room_number_DB")

@@ -40,6 +40,35 @@ Namespace Global.System.Data.OleDb
             engine.Dispose()
             engine = Nothing
         End Sub
+
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction(Me)
+        End Function
+    End Class
+
+    ' Commands on the connection take part without being told; closing the connection before
+    ' Commit rolls the work back, as with Jet.
+    Public Class OleDbTransaction
+        Public Property Connection As OleDbConnection
+
+        Friend Sub New(connection As OleDbConnection)
+            Me.Connection = connection
+            Run("BEGIN")
+        End Sub
+
+        Public Sub Commit()
+            Run("COMMIT")
+        End Sub
+
+        Public Sub Rollback()
+            Run("ROLLBACK")
+        End Sub
+
+        Private Sub Run(sql As String)
+            If Connection Is Nothing Then Throw New InvalidOperationException("The transaction has completed.")
+            Call New OleDbCommand(sql, Connection).ExecuteNonQuery()
+            If sql <> "BEGIN" Then Connection = Nothing
+        End Sub
     End Class
 
     Public Class OleDbParameter
@@ -83,6 +112,10 @@ Namespace Global.System.Data.OleDb
         Public Sub New(cmdText As String, connection As OleDbConnection)
             CommandText = cmdText
             Me.Connection = connection
+        End Sub
+
+        Public Sub New(cmdText As String, connection As OleDbConnection, transaction As OleDbTransaction)
+            Me.New(cmdText, connection)
         End Sub
 
         Public Function ExecuteNonQuery() As Integer

@@ -76,7 +76,7 @@ Partial Public Class flat
     End Function
     ''' <summary>
     ''' Dates here are month/year. Each year step adds 12 and each month step adds 1, e.g. 3/2020 to
-    ''' 5/2021 gives 12 + 2 = 14.
+    ''' 5/2021 gives 12 + 2 = 14; each month step back takes 1, e.g. 11/2020 to 2/2021 gives 12 - 9 = 3.
     ''' </summary>
     Private Function find_diff_month(ByVal date1 As String, ByVal date2 As String) As Integer
         Dim tmp_date1, tmp_date2, DiffMonth, i As Object
@@ -92,6 +92,11 @@ Partial Public Class flat
         For i = CInt(tmp_date1(0)) To CInt(tmp_date2(0)) - 1
 
             DiffMonth = DiffMonth + 1
+        Next i
+
+        For i = CInt(tmp_date2(0)) To CInt(tmp_date1(0)) - 1
+
+            DiffMonth = DiffMonth - 1
         Next i
 
         find_diff_month = DiffMonth

@@ -24,7 +24,7 @@ Partial Public Class flat
             ' The connection is reopened for each query and closed right after it. The same
             ' pattern repeats below.
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -37,7 +37,7 @@ Partial Public Class flat
             If ds.Tables("room").Rows.Count <> 0 Then
 
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
                     .ConnectionString = strConn
@@ -56,7 +56,7 @@ Partial Public Class flat
                 Dim k4
                 For i = 0 To ds.Tables("room").Rows.Count - 1
                     With conn1
-                        If .State = ConnectionState.Connecting Then
+                        If .State <> ConnectionState.Closed Then
                             .Close()
                         End If
                         .ConnectionString = strConn
@@ -74,7 +74,7 @@ Partial Public Class flat
                     ' electric reading. Skipped rooms still use up a number from i.
                     If ds2.Tables("unit_electric").Rows.Count <> 0 And ds2.Tables("unit_water").Rows.Count <> 0 Then
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
                             .ConnectionString = strConn
@@ -106,7 +106,7 @@ Partial Public Class flat
 
                 conn1.Close()
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
                     .ConnectionString = strConn
@@ -127,7 +127,7 @@ Partial Public Class flat
 
 
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
                             .ConnectionString = strConn
@@ -142,7 +142,7 @@ Partial Public Class flat
                         adap1.Fill(ds2, "unit_water")
                         conn1.Close()
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
                             .ConnectionString = strConn
@@ -210,7 +210,7 @@ Partial Public Class flat
             print_state_now = "rubjai"
             Dim ds As DataSet
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -227,7 +227,7 @@ Partial Public Class flat
             conn1.Close()
             If ds.Tables("rub_jai_chk").Rows.Count <> 0 Then
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
                     .ConnectionString = strConn
@@ -262,7 +262,7 @@ Partial Public Class flat
     ''' </summary>
     Private Function this_mounth_Is_created_rubjai() As Boolean
         With conn1
-            If .State = ConnectionState.Connecting Then
+            If .State <> ConnectionState.Closed Then
                 .Close()
             End If
             .ConnectionString = strConn

@@ -19,12 +19,13 @@ Partial Public Class flat
         Dim data As DataSet
         'เปิดฐานข้อมูล
         With conn1
-            If .State = ConnectionState.Connecting Then
+            If .State = ConnectionState.Open Then
                 conn1.Close()
             End If
             .ConnectionString = strConn
             .Open()
         End With
+        Try
 
         'สั่งคำสั่ง
         date_block = CStr(Now.Date).Split("/")
@@ -106,7 +107,9 @@ Partial Public Class flat
         bainee_view_list.Sorting = SortOrder.Descending
         bainee_view_list.Sort()
 
-        conn1.Close()
+        Finally
+            conn1.Close()
+        End Try
 
     End Sub
     Private Sub process_bainee_paid_cash()
@@ -129,7 +132,8 @@ Partial Public Class flat
 
             'ลบใบแจ้งหนี้ทิ้งแชร์ไฟล์ตาราง
             sqlc = "DELETE * FROM bai_nee WHERE (index_DB=?)"
-            cmda = New OleDbCommand(sqlc, conn1)
+            Dim tran As OleDbTransaction = conn1.BeginTransaction()
+            cmda = New OleDbCommand(sqlc, conn1, tran)
             cmda.Parameters.AddWithValue("@index_DB", "" & row.Item("index_DB"))
             cmda.ExecuteNonQuery()
 
@@ -168,11 +172,12 @@ Partial Public Class flat
             sqlc = sqlc & ")"
 
             'เพิ่มข้อมูล
-            cmda = New OleDbCommand(sqlc, conn1)
+            cmda = New OleDbCommand(sqlc, conn1, tran)
             For k As Integer = 0 To values.Length - 1
                 cmda.Parameters.AddWithValue("@p" & k, values(k))
             Next
             cmda.ExecuteNonQuery()
+            tran.Commit()
             conn1.Close()
 
             data_date = CStr(ds_bainee_open.Tables("bai_nee").Rows(0).Item("create_date_DB")).Split("/")
@@ -203,12 +208,14 @@ Partial Public Class flat
             bainee_paid_ID_txt.SelectAll()
 
         Catch
-            ' Only error number 5 shows a message; any other failure exits silently. Finally
+            ' Error number 5 shows the database message; any other failure shows its description. Finally
             ' closes the connection in every case.
             If Err.Number = 5 Then
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 conn1.Close()
 
+            Else
+                MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
         Finally
             conn1.Close()

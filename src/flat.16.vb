@@ -162,7 +162,7 @@ Partial Public Class flat
         Dim bainee_ds As DataSet
         Cursor.Current = Cursors.WaitCursor
         With conn1
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn
             .Open()
         End With

@@ -23,6 +23,7 @@ Partial Public Class flat
             bainee_edit_nam_unit_txt.Focus()
             Exit Sub
         End If
+        Dim tx As OleDbTransaction = Nothing
         Try
             Cursor.Current = Cursors.WaitCursor
             With conn1
@@ -30,6 +31,7 @@ Partial Public Class flat
                 ' OleDbConnection accepts a new ConnectionString only while it is closed.
                 .ConnectionString = strConn
                 .Open()
+                tx = .BeginTransaction()
             End With
             Dim sql1, cmd1 As Object
             Dim cmd2, cmd3, cmd4, cmd5 As OleDbCommand
@@ -39,7 +41,7 @@ Partial Public Class flat
             ' The bill is keyed by index_DB, and the same value is written back in the insert
             ' below.
             sql4 = "DELETE * FROM bai_nee WHERE (index_DB=?)"
-            cmd1 = New OleDbCommand(sql4, conn1)
+            cmd1 = New OleDbCommand(sql4, conn1, tx)
             cmd1.Parameters.AddWithValue("?", ds_bainee_edit.Tables("bai_nee").Rows(0).Item("index_DB") & "")
             cmd1.ExecuteNonQuery()
             ' Charge = rate × (new reading − unit_first_DB from the unit_water row), e.g. rate 18,
@@ -52,7 +54,7 @@ Partial Public Class flat
             ' 19 placeholders for the 19 parameters below. The & "" on each value passes it as a
             ' string.
             sql4 = "INSERT INTO bai_nee (" & bainee_cols & ") VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
-            sql1 = New OleDbCommand(sql4, conn1)
+            sql1 = New OleDbCommand(sql4, conn1, tx)
             'index_DB
             sql1.Parameters.AddWithValue("?", ds_bainee_edit.Tables("bai_nee").Rows(0).Item("index_DB") & "")
             'room_number_DB
@@ -98,12 +100,12 @@ Partial Public Class flat
             sql4 = "DELETE * FROM room WHERE (room_number_DB=?)"
             ' The room row is keyed by room_number_DB. Its re-inserted copy differs from the old
             ' one only in room_rate_DB, taken from the screen.
-            cmd6 = New OleDbCommand(sql4, conn1)
+            cmd6 = New OleDbCommand(sql4, conn1, tx)
             cmd6.Parameters.AddWithValue("?", ds_bainee_edit.Tables("room").Rows(0).Item("room_number_DB") & "")
             cmd6.ExecuteNonQuery()
             ' 12 placeholders, in the order of room_cols.
             sql4 = "INSERT INTO room (" & room_cols & ") VALUES (?,?,?,?,?,?,?,?,?,?,?,?)"
-            cmd2 = New OleDbCommand(sql4, conn1)
+            cmd2 = New OleDbCommand(sql4, conn1, tx)
             'room_number_DB
             cmd2.Parameters.AddWithValue("?", ds_bainee_edit.Tables("room").Rows(0).Item("room_number_DB") & "")
             'status_DB
@@ -131,14 +133,14 @@ Partial Public Class flat
             cmd2.ExecuteNonQuery()
 
             sql4 = "DELETE * FROM rub_jai WHERE (index_DB=?)"
-            cmd7 = New OleDbCommand(sql4, conn1)
+            cmd7 = New OleDbCommand(sql4, conn1, tx)
             cmd7.Parameters.AddWithValue("?", ds_bainee_edit.Tables("rub_jai").Rows(0).Item("index_DB") & "")
             cmd7.ExecuteNonQuery()
             sql4 = "INSERT INTO rub_jai (" & rubjai_cols & ") VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
             ' room_number_DB and status_DB come from the room row, not from rub_jai. The receipt
             ' gets the same recalculated water and electricity charges as the bill, while
             ' rub_room_value_DB keeps its stored value.
-            cmd3 = New OleDbCommand(sql4, conn1)
+            cmd3 = New OleDbCommand(sql4, conn1, tx)
             'index_DB
             cmd3.Parameters.AddWithValue("?", ds_bainee_edit.Tables("rub_jai").Rows(0).Item("index_DB") & "")
             'room_number_DB
@@ -175,13 +177,13 @@ Partial Public Class flat
             ' date, not copied.
             cmd3.ExecuteNonQuery()
             sql4 = "DELETE * FROM unit_water WHERE (index_DB=?)"
-            cmd8 = New OleDbCommand(sql4, conn1)
+            cmd8 = New OleDbCommand(sql4, conn1, tx)
             cmd8.Parameters.AddWithValue("?", ds_bainee_edit.Tables("unit_water").Rows(0).Item("index_DB") & "")
             cmd8.ExecuteNonQuery()
             ' Only unit_second_DB changes. unit_first_DB is kept, so a later correction computes
             ' the charge from the same starting reading.
             sql4 = "INSERT INTO unit_water (" & unit_water_cols & ") VALUES (?,?,?,?,?,?)"
-            cmd4 = New OleDbCommand(sql4, conn1)
+            cmd4 = New OleDbCommand(sql4, conn1, tx)
             'index_DB
             cmd4.Parameters.AddWithValue("?", ds_bainee_edit.Tables("unit_water").Rows(0).Item("index_DB") & "")
             'room_number_DB
@@ -196,12 +198,12 @@ Partial Public Class flat
             cmd4.Parameters.AddWithValue("?", Grobal_function.Convert_for_compare_date(ds_bainee_edit.Tables("unit_water").Rows(0).Item("date_DB")) & "")
             cmd4.ExecuteNonQuery()
             sql4 = "DELETE * FROM unit_electric WHERE (index_DB=?)"
-            cmd9 = New OleDbCommand(sql4, conn1)
+            cmd9 = New OleDbCommand(sql4, conn1, tx)
             cmd9.Parameters.AddWithValue("?", ds_bainee_edit.Tables("unit_electric").Rows(0).Item("index_DB") & "")
             cmd9.ExecuteNonQuery()
             ' Same pattern as the water meter, with the electricity reading from the screen.
             sql4 = "INSERT INTO unit_electric (" & unit_electric_cols & ") VALUES (?,?,?,?,?,?)"
-            cmd5 = New OleDbCommand(sql4, conn1)
+            cmd5 = New OleDbCommand(sql4, conn1, tx)
             'index_DB
             cmd5.Parameters.AddWithValue("?", ds_bainee_edit.Tables("unit_electric").Rows(0).Item("index_DB") & "")
             'room_number_DB
@@ -215,6 +217,7 @@ Partial Public Class flat
             'date_compare_DB
             cmd5.Parameters.AddWithValue("?", Grobal_function.Convert_for_compare_date(ds_bainee_edit.Tables("unit_electric").Rows(0).Item("date_DB")) & "")
             cmd5.ExecuteNonQuery()
+            tx.Commit()
             ' Closed before the message box, so the connection is not held while the dialog waits
             ' for the user.
             conn1.Close()
@@ -240,6 +243,12 @@ Partial Public Class flat
             bainee_paid_ID_txt.Focus()
             bainee_paid_ID_txt.SelectAll()
         Catch
+            If tx IsNot Nothing AndAlso tx.Connection IsNot Nothing Then
+                Try
+                    tx.Rollback()
+                Catch
+                End Try
+            End If
             ' Only error number 5 shows a message. Any other error ends the handler with no
             ' message and leaves the screen as it was.
             If Err.Number = 5 Then

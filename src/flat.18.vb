@@ -178,6 +178,8 @@ Partial Public Class flat
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 conn1.Close()
                 Exit Sub
+            Else
+                MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
 
 
@@ -201,15 +203,17 @@ Partial Public Class flat
         'fill
 
         With conn1
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State = ConnectionState.Open Then .Close()
             .ConnectionString = Global_Var.strConn
             .Open()
 
         End With
-        dat_table = New System.Data.OleDb.OleDbDataAdapter(sql, conn1)
-        dat_table.Fill(dat_set, ds_table_name)
-
-        conn1.Close()
+        Try
+            dat_table = New System.Data.OleDb.OleDbDataAdapter(sql, conn1)
+            dat_table.Fill(dat_set, ds_table_name)
+        Finally
+            conn1.Close()
+        End Try
         Return dat_set
 
     End Function
@@ -323,6 +327,7 @@ Partial Public Class flat
         Dim x As System.Drawing.Printing.PaperSource = prtPageSetting.PaperSource
         ' These values go to prtDoc. The dialog below gets a new PrintDocument, so it does not
         ' show them. 100 x 100 is 1 x 1 inch.
+        prtDoc.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize()
         prtDoc.DefaultPageSettings.PaperSize.PaperName = "KODANG"
         prtDoc.DefaultPageSettings.PaperSize.Width = 100
         prtDoc.DefaultPageSettings.PaperSize.Height = 100

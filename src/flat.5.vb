@@ -95,7 +95,7 @@ Partial Public Class flat
     End Sub
     Private Function search_room(ByVal ds As DataSet, ByVal room_number As String) As DataSet
         With conn1
-            If (.State = ConnectionState.Connecting) Then .Close()
+            If (.State <> ConnectionState.Closed) Then .Close()
             .ConnectionString = strConn
             .Open()
         End With
@@ -202,22 +202,23 @@ Partial Public Class flat
         Try
             Dim str As Object
             With conn1
-                If (.State = ConnectionState.Connecting) Then .Close()
+                If (.State <> ConnectionState.Closed) Then .Close()
                 .ConnectionString = strConn
                 .Open()
             End With
 
             ' The old row is deleted first so that the insert below can add a row with the same
             ' room number. Both steps need the row loaded by the last successful search.
+            Dim tran As OleDbTransaction = conn1.BeginTransaction()
             str = "DELETE * FROM room WHERE (room_number_DB=?)"
-            Dim sql_com As New OleDbCommand(str, conn1)
+            Dim sql_com As New OleDbCommand(str, conn1, tran)
             sql_com.Parameters.AddWithValue("@room_number", tab4)
             sql_com.ExecuteNonQuery()
 
             ' OleDb fills the twelve "?" by position, so the order of the AddWithValue calls must
             ' match the column order in room_cols.
             str = "INSERT INTO room (" & room_cols & ") VALUES (?,?,?,?,?,?,?,?,?,?,?,?)"
-            Dim sql_com1 As New OleDbCommand(str, conn1)
+            Dim sql_com1 As New OleDbCommand(str, conn1, tran)
             sql_com1.Parameters.AddWithValue("@room_number", tab4)
             sql_com1.Parameters.AddWithValue("@status", ds_set_roomname.Tables("room").Rows(0).Item("status_DB"))
             sql_com1.Parameters.AddWithValue("@name", ds_set_roomname.Tables("room").Rows(0).Item("name_DB"))
@@ -233,23 +234,26 @@ Partial Public Class flat
             sql_com1.Parameters.AddWithValue("@madjam", ds_set_roomname.Tables("room").Rows(0).Item("madjam_DB"))
             sql_com1.Parameters.AddWithValue("@input_date", ds_set_roomname.Tables("room").Rows(0).Item("input_date_DB"))
             sql_com1.ExecuteNonQuery()
+            tran.Commit()
             conn1.Close()
             Process_room_now_view("insetroom")
             set_detail_once_group.Enabled = False
             set_detail_same_group.Enabled = False
             MsgBox("แก้ไขรายการของห้อง " & tab4 & " เรียบร้อยแล้ว", MsgBoxStyle.Information, "แฟลต")
         Catch
-            ' Only error number 5 shows a message, disables the groups and closes the connection.
-            ' Any other error is caught with no message and leaves the form as it was.
+            ' Error number 5 shows a message, disables the groups and closes the connection.
+            ' Any other error shows the same message and leaves the form as it was.
             If Err.Number = 5 Then
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 set_detail_once_group.Enabled = False
                 set_detail_same_group.Enabled = False
                 output_save_btn.Focus()
                 conn1.Close()
+            Else
+                MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
         Finally
-
+            conn1.Close()
         End Try
     End Sub
     Private Sub set_room_rate_all_value_txt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles set_room_rate_all_value_txt.KeyDown

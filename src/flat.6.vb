@@ -33,7 +33,7 @@ Partial Public Class flat
                 Process_room_now_view("insetroom")
                 MsgBox("เปลี่ยนแปลงราคาห้องต่อเดือน ทุกห้องแล้ว", 64, "แฟลต")
             Catch
-                If Err.Number = 5 Then
+                If Err.Number <> 0 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", 16, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
@@ -116,6 +116,8 @@ Partial Public Class flat
             Catch ex As Exception
                 MsgBox("เกิดการผิดพลาดในการติดต่อกับฐานข้อมูลโปรดตรวจสอบ", 16, "แฟลต")
                 conn1.Close()
+                Cursor.Current = Cursors.Default
+                Exit Sub
             Finally
                 conn1.Close()
             End Try
@@ -310,6 +312,7 @@ Partial Public Class flat
 
     Private Sub set_detail_same_save_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles set_detail_same_save_btn.Click
         Dim i
+        Dim trans As OleDbTransaction = Nothing
         If set_detail_same_waterprotect_txt.Text = "" Then
             set_detail_same_waterprotect_txt.Focus()
             set_detail_same_waterprotect_txt.SelectAll()
@@ -336,11 +339,12 @@ Partial Public Class flat
             ' that snapshot, not from a row that was just deleted.
             adap1 = New OleDbDataAdapter("SELECT * FROM room", conn1)
             adap1.Fill(ds_check, "room")
+            trans = conn1.BeginTransaction()
 
             'Deleted and Insert  of room
             For i = 0 To ds_check.Tables("room").Rows.Count - 1
                 Dim commandRW = "DELETE * FROM room WHERE (room_number_DB=?)"
-                Dim cmdRW As New OleDbCommand(commandRW, conn1)
+                Dim cmdRW As New OleDbCommand(commandRW, conn1, trans)
                 ' Concatenating "" turns a DBNull field into an empty string. This way a null
                 ' column becomes "" in the new row instead of failing.
                 cmdRW.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("room_number_DB") & "")
@@ -348,7 +352,7 @@ Partial Public Class flat
 
                 commandRW = "INSERT INTO room (" & room_cols & ") VALUES ("
                 commandRW &= "?,?,?,?,?,?,?,?,?,?,?,?)"
-                Dim cmd2 As New OleDbCommand(commandRW, conn1)
+                Dim cmd2 As New OleDbCommand(commandRW, conn1, trans)
                 cmd2.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("room_number_DB") & "")
                 cmd2.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("status_DB") & "")
                 cmd2.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("name_DB") & "")
@@ -365,9 +369,11 @@ Partial Public Class flat
                 cmd2.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("input_date_DB") & "")
                 cmd2.ExecuteNonQuery()
             Next i
+            trans.Commit()
 
         Catch
-            If Err.Number = 5 Then
+            If trans IsNot Nothing Then trans.Rollback()
+            If Err.Number <> 0 Then
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", 16, "ข้อผิดพลาด")
                 output_save_btn.Focus()
                 conn1.Close()

@@ -67,13 +67,9 @@ Partial Public Class flat
         Dim w As Date
         w = Now
         mm = w.Month & ""
-        w = Now
         dd = w.Day & ""
-        w = Now
         hh = w.Hour & ""
-        w = Now
         nn = w.Minute & ""
-        w = Now
         ss = w.Second & ""
 
         ' Zero-padding keeps every part two digits wide, so the length stays fixed and string
@@ -84,7 +80,7 @@ Partial Public Class flat
         If Len(nn & "") < 2 Then nn = "0" & nn
         If Len(ss & "") < 2 Then ss = "0" & ss
 
-        time_number = CType(Now.Year, String) + mm + dd + hh + nn + ss
+        time_number = CType(w.Year, String) + mm + dd + hh + nn + ss
         Return time_number
     End Function
 End Class

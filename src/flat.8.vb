@@ -62,10 +62,10 @@ Partial Public Class flat
         ' number from create_list_number.
         BA_index = create_list_number()
 
-        ' This assumes the short date text splits on "/" into day, month and year. Later code
-        ' reads get_date(0) as the day, get_date(1) as the month and get_date(2) as the year, so
-        ' any other date format breaks the invoice maths.
-        get_date = CStr(Now().Date).Split("/")
+        ' The date text is always built as day, month and year joined by "/", whatever the
+        ' machine's short date format. Later code reads get_date(0) as the day, get_date(1) as
+        ' the month and get_date(2) as the year.
+        get_date = Now().Date.ToString("d\/M\/yyyy").Split("/")
 
         dateIn_outForSearch = get_date(1) & "/" & get_date(2)
         room_index = 0
@@ -140,9 +140,9 @@ Partial Public Class flat
                 xCmd2.ExecuteNonQuery()
                 conn1.Close()
             Catch
-                ' Only error number 5 leaves the handler. Any other error falls through to the
-                ' code after End Try and the success message.
-                If Err.Number = 5 Then
+                ' Any error shows the message and leaves the handler, so the success message
+                ' is not reached.
+                If Err.Number <> 0 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
@@ -268,7 +268,7 @@ Partial Public Class flat
                     xCmd.ExecuteNonQuery()
                     conn1.Close()
                 Catch
-                    If Err.Number = 5 Then
+                    If Err.Number <> 0 Then
                         MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "ข้อผิดพลาด")
                         output_save_btn.Focus()
                         conn1.Close()
@@ -279,7 +279,7 @@ Partial Public Class flat
 
                 End Try
                 conn1.Close()
-                ' This block runs even when the inserts above failed with an error other than 5.
+                ' This block runs only when the inserts above succeeded.
                 Try
                     If conn1.State = ConnectionState.Connecting Then conn1.Close()
                     conn1.ConnectionString = strConn
@@ -352,7 +352,7 @@ Partial Public Class flat
                     bai_nee_cmd.ExecuteNonQuery()
                     conn1.Close()
                 Catch
-                    If Err.Number = 5 Then
+                    If Err.Number <> 0 Then
                         MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "ข้อผิดพลาด")
                         output_save_btn.Focus()
                         conn1.Close()
@@ -374,7 +374,7 @@ Partial Public Class flat
 #End Region
         End If
 
-        ' The form locks after every path except an error-5 exit, including Cancel in the dialog,
+        ' The form locks after every path except an error exit, including Cancel in the dialog,
         ' so the same entry can't be saved twice.
         input_detail_group.Enabled = False
         input_save_btn.Enabled = False

@@ -55,7 +55,7 @@ Partial Public Class flat
                 With Me.conn1
                     ' conn1 is closed again after each fill, so on later calls it is already
                     ' closed when ConnectionString is set.
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn
                     .Open()
                 End With

@@ -19,9 +19,9 @@ Partial Public Class flat
         Dim list_date
 
         With conn1
-            ' Only a connecting state is closed here. Each block closes conn1 when it finishes so
-            ' the next Open does not find it already open.
-            If .State = ConnectionState.Connecting Then .Close()
+            ' Any state other than closed is closed here, so the Open below does not find it
+            ' already open.
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn
             .Open()
         End With
@@ -71,7 +71,7 @@ Partial Public Class flat
         Dim list_date
 
         With conn1
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn
             .Open()
         End With
@@ -271,9 +271,9 @@ Partial Public Class flat
 
                 conn1.Close()
             Catch
-                ' On error 5 the method exits before printing, and the save button stays enabled
+                ' On any error the method exits before printing, and the save button stays enabled
                 ' so the move-out can be retried.
-                If Err.Number = 5 Then
+                If Err.Number <> 0 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
@@ -354,7 +354,7 @@ Partial Public Class flat
     Private Function search_room_namfai(ByVal ds As DataSet, ByVal room_number As String) As DataSet
         ' Connection
         With conn1
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn
             .Open()
         End With
@@ -389,7 +389,7 @@ Partial Public Class flat
         Dim ds As DataSet
 
         With conn1
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn
             .Open()
         End With

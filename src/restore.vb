@@ -78,6 +78,7 @@ Public Class restore
             ' Only a folder that passes the check replaces the remembered restore folder, so a
             ' failed lookup leaves the previous folder as the restore source.
             restore_path_mem = restore_path_txt.Text
+            isChoosedRestoreDat = False
         Else
             dtGrid1.Clear()
             isChoosedRestoreDat = False
@@ -153,10 +154,10 @@ Public Class restore
                             num(CInt(result4)) = CInt(result4)
                             result4 += 1
                         End If
+                        pre_dat = convertdat(0)
                     End If
-                    ' pre_dat is set for every recognised file, even when its set is incomplete,
-                    ' so later files with the same date are not listed.
-                    pre_dat = convertdat(0)
+                    ' pre_dat is set only for a complete set, so later files with the same date
+                    ' are not listed once one complete set of that date is found.
                 End If
                 i += 1
             Loop
@@ -187,9 +188,10 @@ Public Class restore
         Dim filename As String = get_filename(path)
         Dim fn1() As String = filename.Split("_")
         Dim result1 As Object = False
-        ' AndAlso keeps CInt from running unless there are three parts; a non-numeric run number
-        ' throws instead of returning False.
-        If fn1.Length = 3 AndAlso CInt(fn1(1)) >= 1 Then result1 = True
+        ' AndAlso keeps the parse from running unless there are three parts; a non-numeric run
+        ' number leaves result1 False.
+        Dim run_num As Integer = 0
+        If fn1.Length = 3 AndAlso Integer.TryParse(fn1(1), run_num) AndAlso run_num >= 1 Then result1 = True
 
         '########### ส่วนตรวจสอบชื่อเปล่าๆก่อนที่จะมีการต่อท้าย #############
         Dim fn2() As String = fn1(0).Split("-")

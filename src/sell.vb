@@ -102,17 +102,20 @@ Public Class sell
         End If
 
         ' Deletes leave blank rows after the live ones, so a newly fetched row lands after them.
-        ' It is copied into the first blank slot, at index cnt, and the end row is blanked
+        ' Each one is copied into the next blank slot, from index cnt on, and its end row is blanked
         ' instead, so live rows stay at 0 to cnt-1 and del_num still counts the blanks.
         If (del_num <> 0 And cnt <> 0) Or sell_event_now = "Process_deled" Then
-            Me.Ds_sell1.Tables("stock").Rows(cnt).Item("value_DB") = Me.Ds_sell1.Tables("stock").Rows(Me.Ds_sell1.Tables("stock").Rows.Count - 1).Item("value_DB")
-            Me.Ds_sell1.Tables("stock").Rows(cnt).Item("code_DB") = Me.Ds_sell1.Tables("stock").Rows(Me.Ds_sell1.Tables("stock").Rows.Count - 1).Item("code_DB")
-            Me.Ds_sell1.Tables("stock").Rows(cnt).Item("name_DB") = Me.Ds_sell1.Tables("stock").Rows(Me.Ds_sell1.Tables("stock").Rows.Count - 1).Item("name_DB")
-            Me.Ds_sell1.Tables("stock").Rows(cnt).Item("detail_DB") = Me.Ds_sell1.Tables("stock").Rows(Me.Ds_sell1.Tables("stock").Rows.Count - 1).Item("detail_DB")
-            Me.Ds_sell1.Tables("stock").Rows(Me.Ds_sell1.Tables("stock").Rows.Count - 1).Item("value_DB") = 0
-            Me.Ds_sell1.Tables("stock").Rows(Me.Ds_sell1.Tables("stock").Rows.Count - 1).Item("code_DB") = ""
-            Me.Ds_sell1.Tables("stock").Rows(Me.Ds_sell1.Tables("stock").Rows.Count - 1).Item("name_DB") = ""
-            Me.Ds_sell1.Tables("stock").Rows(Me.Ds_sell1.Tables("stock").Rows.Count - 1).Item("detail_DB") = ""
+            For k As Integer = 0 To Me.Ds_sell1.Tables("stock").Rows.Count - cnt - del_num - 1
+                Dim src As Integer = cnt + del_num + k
+                Me.Ds_sell1.Tables("stock").Rows(cnt + k).Item("value_DB") = Me.Ds_sell1.Tables("stock").Rows(src).Item("value_DB")
+                Me.Ds_sell1.Tables("stock").Rows(cnt + k).Item("code_DB") = Me.Ds_sell1.Tables("stock").Rows(src).Item("code_DB")
+                Me.Ds_sell1.Tables("stock").Rows(cnt + k).Item("name_DB") = Me.Ds_sell1.Tables("stock").Rows(src).Item("name_DB")
+                Me.Ds_sell1.Tables("stock").Rows(cnt + k).Item("detail_DB") = Me.Ds_sell1.Tables("stock").Rows(src).Item("detail_DB")
+                Me.Ds_sell1.Tables("stock").Rows(src).Item("value_DB") = 0
+                Me.Ds_sell1.Tables("stock").Rows(src).Item("code_DB") = ""
+                Me.Ds_sell1.Tables("stock").Rows(src).Item("name_DB") = ""
+                Me.Ds_sell1.Tables("stock").Rows(src).Item("detail_DB") = ""
+            Next
             sell_event_now = ""
         End If
 
@@ -217,7 +220,7 @@ Public Class sell
     End Sub
 
     Private Sub sell_del_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sell_del_btn.Click, menu_dellist.Click
-        If Not (Me.sell_code_txt.Text = "") Then
+        If Not (Me.sell_code_txt.Text = "") And sell_event_now = "list_clicked" Then
             Process_del()
         Else
             Me.sell_code_txt.Focus()
@@ -316,9 +319,9 @@ Public Class sell
                 Next
             Next
             value_sell = tmparray_value_sell
-            ' The sale is printed and then cleared, so its data is gone once printing returns.
+            ' The sale is printed and then cleared when a printer is installed, so its data is gone once printing returns.
             Me.PrintNow()
-            Process_restart()
+            If IsInstallPrinter() Then Process_restart()
         End If
     End Sub
 
@@ -366,7 +369,7 @@ Public Class sell
                     Me.stop_index = ((Me.num_page - 1) * 36) + Me.name_sell.Length
                     num_Rows = num_Rows - 36
                 Else
-                    Me.stop_index = ((Me.num_page - 1) * 36) + (Me.name_sell.Length Mod 36)
+                    Me.stop_index = Me.name_sell.Length
                     num_Rows = num_Rows - 36
                 End If
             End If

@@ -122,7 +122,7 @@ Partial Public Class update_version
             Cursor.Current = Cursors.WaitCursor
             '---ตรวจสอบว่าถ้า conn ไว้ ให้ปิดซะ---
 
-            If conn5.State = ConnectionState.Connecting Then
+            If conn5.State = ConnectionState.Open Then
                 conn5.Close()
             End If
             '---ดึง connectionstring ออกมาใช้---
@@ -143,8 +143,11 @@ Partial Public Class update_version
             cmd26.Parameters.AddWithValue("@name_DB", edit_name_txt.Text)
             cmd26.Parameters.AddWithValue("@value_DB", edit_value_txt.Text)
             cmd26.Parameters.AddWithValue("@detail_DB", edit_detail_txt.Text)
-            cmd26.ExecuteNonQuery()
-            conn5.Close()
+            Try
+                cmd26.ExecuteNonQuery()
+            Finally
+                conn5.Close()
+            End Try
             MsgBox("อัพเดทข้อมูลสินค้ารหัส " & edit_code_txt.Text & " ในฐานข้อมูลเรียบร้อยแล้ว", MsgBoxStyle.Information, "อัพเดทข้อมูล")
 
             edit_code_txt.Text = ""

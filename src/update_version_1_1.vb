@@ -21,6 +21,7 @@ Public Class update_version_1_1
         Dim cmd As OleDb.OleDbCommand
         Dim i, updateStr As Object
         Dim deleteStr, sqlstr_field As String
+        Try
         With cn
             If .State = ConnectionState.Connecting Then .Close()
             .ConnectionString = strConn                     ' กำหนดค่า  Connection String ขึ้นอยู่กับต้องการเชื่อมไปยัง Data Source ใด
@@ -91,13 +92,13 @@ Public Class update_version_1_1
             ' must stay in the same order as the column list.
             sqlstr_field = "INSERT INTO account (username_DB,password_DB,name_usr,lastname_usr,type_usr) VALUES (?,?,?,?,?)"
             cmd = New OleDb.OleDbCommand(sqlstr_field, cn)
-            ' Appending "" turns DBNull into an empty string, so every value is sent as a String.
-            ' The provider must convert it to the column's type.
-            cmd.Parameters.AddWithValue("?", Ds.Tables("account").Rows(i).Item("username_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("account").Rows(i).Item("password_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("account").Rows(i).Item("name_usr") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("account").Rows(i).Item("lastname_usr") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("account").Rows(i).Item("type_usr") & "")
+            ' field_value turns DBNull into an empty string only for text columns.
+            ' Values of other columns are sent with their own type.
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("account").Rows(i), "username_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("account").Rows(i), "password_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("account").Rows(i), "name_usr"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("account").Rows(i), "lastname_usr"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("account").Rows(i), "type_usr"))
             cmd.ExecuteNonQuery()
         Next i
         ' Rows already inserted stay in the new file if a later insert fails.
@@ -107,8 +108,8 @@ Public Class update_version_1_1
         For i = 0 To Ds.Tables("kodang_amount").Rows.Count - 1
             sqlstr_field = "INSERT INTO kodang_amount (code_DB,amount) VALUES (?,?)"
             cmd = New OleDb.OleDbCommand(sqlstr_field, cn)
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_amount").Rows(i).Item("code_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_amount").Rows(i).Item("amount") & "")
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_amount").Rows(i), "code_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_amount").Rows(i), "amount"))
             cmd.ExecuteNonQuery()
         Next i
         pgb.Value = pgb.Value + 8
@@ -117,11 +118,11 @@ Public Class update_version_1_1
         For i = 0 To Ds.Tables("kodang_doc_number").Rows.Count - 1
             sqlstr_field = "INSERT INTO kodang_doc_number (list_number,time_DB,date_DB,user_DB,type_DB,search_date_DB) VALUES (?,?,?,?,?,?)"
             cmd = New OleDb.OleDbCommand(sqlstr_field, cn)
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_doc_number").Rows(i).Item("list_number") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_doc_number").Rows(i).Item("time_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_doc_number").Rows(i).Item("date_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_doc_number").Rows(i).Item("user_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_doc_number").Rows(i).Item("type_DB") & "")
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_doc_number").Rows(i), "list_number"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_doc_number").Rows(i), "time_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_doc_number").Rows(i), "date_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_doc_number").Rows(i), "user_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_doc_number").Rows(i), "type_DB"))
             ' search_date_DB is not copied. It is computed from the same row's date_DB.
             cmd.Parameters.AddWithValue("?", convert_to_search_date(Ds.Tables("kodang_doc_number").Rows(i).Item("date_DB")) & "")
             cmd.ExecuteNonQuery()
@@ -132,9 +133,9 @@ Public Class update_version_1_1
         For i = 0 To Ds.Tables("kodang_in").Rows.Count - 1
             sqlstr_field = "INSERT INTO kodang_in (list_number,code_DB,num_DB) VALUES (?,?,?)"
             cmd = New OleDb.OleDbCommand(sqlstr_field, cn)
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_in").Rows(i).Item("list_number") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_in").Rows(i).Item("code_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_in").Rows(i).Item("num_DB") & "")
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_in").Rows(i), "list_number"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_in").Rows(i), "code_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_in").Rows(i), "num_DB"))
             cmd.ExecuteNonQuery()
         Next i
         pgb.Value = pgb.Value + 8
@@ -143,9 +144,9 @@ Public Class update_version_1_1
         For i = 0 To Ds.Tables("kodang_out").Rows.Count - 1
             sqlstr_field = "INSERT INTO kodang_out (list_number,code_DB,num_DB) VALUES (?,?,?)"
             cmd = New OleDb.OleDbCommand(sqlstr_field, cn)
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_out").Rows(i).Item("list_number") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_out").Rows(i).Item("code_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("kodang_out").Rows(i).Item("num_DB") & "")
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_out").Rows(i), "list_number"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_out").Rows(i), "code_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("kodang_out").Rows(i), "num_DB"))
             cmd.ExecuteNonQuery()
         Next i
         pgb.Value = pgb.Value + 8
@@ -154,10 +155,10 @@ Public Class update_version_1_1
         For i = 0 To Ds.Tables("stock").Rows.Count - 1
             sqlstr_field = "INSERT INTO stock (code_DB,name_DB,value_DB,detail_DB) VALUES (?,?,?,?)"
             cmd = New OleDb.OleDbCommand(sqlstr_field, cn)
-            cmd.Parameters.AddWithValue("?", Ds.Tables("stock").Rows(i).Item("code_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("stock").Rows(i).Item("name_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("stock").Rows(i).Item("value_DB") & "")
-            cmd.Parameters.AddWithValue("?", Ds.Tables("stock").Rows(i).Item("detail_DB") & "")
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("stock").Rows(i), "code_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("stock").Rows(i), "name_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("stock").Rows(i), "value_DB"))
+            cmd.Parameters.AddWithValue("?", field_value(Ds.Tables("stock").Rows(i), "detail_DB"))
             cmd.ExecuteNonQuery()
         Next i
         pgb.Value = pgb.Value + 8
@@ -233,6 +234,9 @@ Public Class update_version_1_1
         cmd = New OleDb.OleDbCommand(updateStr, cn)
         cmd.ExecuteNonQuery()
         cn.Close()
+        Finally
+            cn.Close()
+        End Try
 
         ' The button stays hidden and disabled until every step above has succeeded.
         close_btn.Enabled = True
@@ -248,4 +252,9 @@ Public Class update_version_1_1
         ' This closes only this form. Restarting the program is left to the user.
         Me.Close()
     End Sub
+
+    Private Function field_value(ByVal row As DataRow, ByVal name As String) As Object
+        If row.Table.Columns(name).DataType Is GetType(String) Then Return row(name) & ""
+        Return row(name)
+    End Function
 End Class

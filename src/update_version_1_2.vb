@@ -18,11 +18,13 @@ Public Class update_version_1_2
         Dim da2 As OleDb.OleDbDataAdapter
         Dim ds As DataSet
         Dim ds2 As DataSet
+        Dim tx As OleDb.OleDbTransaction
         Dim j
 
         Cursor.Current = Cursors.WaitCursor
         '----คัดลอกข้อมูลมาวางไว้ใน DataSet-----'
         Dim oleConn As New OleDb.OleDbConnection
+        Try
         With oleConn
             If .State = ConnectionState.Connecting Then .Close()
             .ConnectionString = Global_Var.strConn
@@ -73,13 +75,14 @@ Public Class update_version_1_2
             .ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;data source=" & Application.StartupPath & "\database_1_2.mdb;" & "Jet OLEDB:Database Password=dbpass"
             .Open()
         End With
+        tx = oleConn.BeginTransaction()
         ' A table with no rows runs the loop zero times, and the step still advances the progress
         ' bar.
         For j = 0 To ds.Tables("account").Rows.Count - 1
             ' OleDb binds "?" placeholders by position, not by name. The AddWithValue calls must
             ' stay in the same order as the column list.
             str = "INSERT INTO account (username_DB,password_DB,name_usr,lastname_usr,type_usr) VALUES (?,?,?,?,?)"
-            strCmd = New OleDb.OleDbCommand(str, oleConn)
+            strCmd = New OleDb.OleDbCommand(str, oleConn, tx)
             strCmd.Parameters.AddWithValue("@username_DB", ds.Tables("account").Rows(j)("username_DB"))
             strCmd.Parameters.AddWithValue("@password_DB", ds.Tables("account").Rows(j)("password_DB"))
             strCmd.Parameters.AddWithValue("@name_usr", ds.Tables("account").Rows(j)("name_usr"))
@@ -91,7 +94,7 @@ Public Class update_version_1_2
 
         For j = 0 To ds.Tables("kodang_amount").Rows.Count - 1
             str = "INSERT INTO kodang_amount (code_DB,amount) VALUES (?,?)"
-            strCmd = New OleDb.OleDbCommand(str, oleConn)
+            strCmd = New OleDb.OleDbCommand(str, oleConn, tx)
             strCmd.Parameters.AddWithValue("@code_DB", ds.Tables("kodang_amount").Rows(j)("code_DB"))
             strCmd.Parameters.AddWithValue("@amount", ds.Tables("kodang_amount").Rows(j)("amount"))
             strCmd.ExecuteNonQuery()
@@ -100,7 +103,7 @@ Public Class update_version_1_2
 
         For j = 0 To ds.Tables("kodang_doc_number").Rows.Count - 1
             str = "INSERT INTO kodang_doc_number (list_number,time_DB,date_DB,user_DB,type_DB,search_date_DB) VALUES (?,?,?,?,?,?)"
-            strCmd = New OleDb.OleDbCommand(str, oleConn)
+            strCmd = New OleDb.OleDbCommand(str, oleConn, tx)
             strCmd.Parameters.AddWithValue("@list_number", ds.Tables("kodang_doc_number").Rows(j)("list_number"))
             strCmd.Parameters.AddWithValue("@time_DB", ds.Tables("kodang_doc_number").Rows(j)("time_DB"))
             strCmd.Parameters.AddWithValue("@date_DB", ds.Tables("kodang_doc_number").Rows(j)("date_DB"))
@@ -113,7 +116,7 @@ Public Class update_version_1_2
 
         For j = 0 To ds.Tables("kodang_in").Rows.Count - 1
             str = "INSERT INTO kodang_in (list_number,code_DB,num_DB) VALUES (?,?,?)"
-            strCmd = New OleDb.OleDbCommand(str, oleConn)
+            strCmd = New OleDb.OleDbCommand(str, oleConn, tx)
             strCmd.Parameters.AddWithValue("@list_number", ds.Tables("kodang_in").Rows(j)("list_number"))
             strCmd.Parameters.AddWithValue("@code_DB", ds.Tables("kodang_in").Rows(j)("code_DB"))
             strCmd.Parameters.AddWithValue("@num_DB", ds.Tables("kodang_in").Rows(j)("num_DB"))
@@ -123,7 +126,7 @@ Public Class update_version_1_2
 
         For j = 0 To ds.Tables("kodang_out").Rows.Count - 1
             str = "INSERT INTO kodang_out (list_number,code_DB,num_DB) VALUES (?,?,?)"
-            strCmd = New OleDb.OleDbCommand(str, oleConn)
+            strCmd = New OleDb.OleDbCommand(str, oleConn, tx)
             strCmd.Parameters.AddWithValue("@list_number", ds.Tables("kodang_out").Rows(j)("list_number"))
             strCmd.Parameters.AddWithValue("@code_DB", ds.Tables("kodang_out").Rows(j)("code_DB"))
             strCmd.Parameters.AddWithValue("@num_DB", ds.Tables("kodang_out").Rows(j)("num_DB"))
@@ -134,7 +137,7 @@ Public Class update_version_1_2
 
         For j = 0 To ds.Tables("stock").Rows.Count - 1
             str = "INSERT INTO stock (code_DB,name_DB,value_DB,detail_DB) VALUES (?,?,?,?)"
-            strCmd = New OleDb.OleDbCommand(str, oleConn)
+            strCmd = New OleDb.OleDbCommand(str, oleConn, tx)
             strCmd.Parameters.AddWithValue("@code_DB", ds.Tables("stock").Rows(j)("code_DB"))
             strCmd.Parameters.AddWithValue("@name_DB", ds.Tables("stock").Rows(j)("name_DB"))
             strCmd.Parameters.AddWithValue("@value_DB", ds.Tables("stock").Rows(j)("value_DB"))
@@ -143,6 +146,7 @@ Public Class update_version_1_2
         Next
         pgb.Value += 8
 
+        tx.Commit()
         oleConn.Close()
         '-------------------------------------------'
         '------------ลบทุกตารางในฐานข้อมูล-----------'
@@ -208,6 +212,9 @@ Public Class update_version_1_2
         ' or title bar, so this button is its visible way out.
         event_txt.Text = "ปรับปรุงฐานข้อมูลเรียบร้อยแล้ว" & vbLf & "โปรดปิดหน้าต่างนี้และเปิดโปรแกรมใหม่อีกครั้ง"
         Cursor.Current = Cursors.Default
+        Finally
+            oleConn.Dispose()
+        End Try
     End Sub
 
     Private Sub close_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles close_btn.Click

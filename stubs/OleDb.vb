@@ -41,6 +41,11 @@ Namespace Global.System.Data.OleDb
             engine = Nothing
         End Sub
 
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            Close()
+            MyBase.Dispose(disposing)
+        End Sub
+
         Public Function BeginTransaction() As OleDbTransaction
             Return New OleDbTransaction(Me)
         End Function

@@ -70,6 +70,7 @@ Public Class update_version_1_2_2
     Dim dataAdapter As OleDb.OleDbDataAdapter
     Dim dataSet_load As System.Data.DataSet
     Dim dataAdapter_load As OleDb.OleDbDataAdapter
+    Dim update_ok As Boolean = True
     ' Set before any work so later Timer1 ticks fall through both branches of the Tick handler.
     ' Process runs at most once per form instance.
     IsStopProcess = True
@@ -112,7 +113,7 @@ Public Class update_version_1_2_2
     Catch
       ' Only Err.Number 5 clears the flag. With any other error the flag stays True and the
       ' success text is shown.
-      If Err.Number = 5 Then chk_first_time = False
+      If Err.Number = 5 Then chk_first_time = False Else update_ok = False
     Finally
       conn1.Close()
     End Try
@@ -143,6 +144,7 @@ Public Class update_version_1_2_2
         oleDBSelectCommand.ExecuteNonQuery()
       End If
     Catch
+      update_ok = False
       If Err.Number = 5 Then chk_first_time = False
     Finally
       conn1.Close()
@@ -185,6 +187,8 @@ Public Class update_version_1_2_2
       If Err.Number = 5 Then
         chk_first_time = False
         conn1.Close()
+      Else
+        update_ok = False
       End If
     Finally
       conn1.Close()
@@ -281,6 +285,7 @@ Public Class update_version_1_2_2
       End If
       conn1.Close()
     Catch
+      update_ok = False
       If Err.Number = 5 Then
         chk_first_time = False
         conn1.Close()
@@ -295,7 +300,8 @@ Public Class update_version_1_2_2
     End If
     Me.Update()
     ' This uses strConn_update_version, not strConn. The block is outside any Try and runs
-    ' whatever steps 1 to 4 reported, so an error here leaves the Tick handler.
+    ' only when steps 1 to 4 reported no problem, so an error here leaves the Tick handler.
+    If update_ok Then
     With conn1
       If .State = ConnectionState.Connecting Then .Close()
       .ConnectionString = strConn_update_version
@@ -308,6 +314,7 @@ Public Class update_version_1_2_2
     oleDBSelectCommand.ExecuteNonQuery()
 
     conn1.Close()
+    End If
     update_msg_txt.Text = "5) ปรับปรุงเงื่อนไข สำเร็จ!" & update_msg_txt.Text
     pgb.Value = 100
     Status_msg_txt.Text = "การปรับปรุงสำเร็จ โปรดปิดโปรแกรมและเปิดใหม่อีกครั้ง"
@@ -352,8 +359,8 @@ Public Class update_version_1_2_2
     IsAllowDrag = True
     ' The pointer's offset from the form corner is kept, so the form follows the pointer instead
     ' of jumping its corner under it.
-    Where_on_plate_x = Cursor.Position.X - Me.DesktopLocation.X
-    Where_on_plate_y = Cursor.Position.Y - Me.DesktopLocation.Y
+    Where_on_plate_x = Cursor.Position.X - Me.Location.X
+    Where_on_plate_y = Cursor.Position.Y - Me.Location.Y
   End Sub
   Private Sub TitleBar_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TitleBar.MouseLeave
     ' Leaving the 16-pixel title bar ends the drag, so a fast pointer movement that outruns the
@@ -367,10 +374,10 @@ Public Class update_version_1_2_2
   Private Sub Drag_plate()
     If IsAllowDrag Then
       Me.Location = New Point(Cursor.Position.X - Where_on_plate_x, Cursor.Position.Y - Where_on_plate_y)
-      While Where_on_plate_x > TitleBar.Width Or Where_on_plate_y > TitleBar.Height
-        Where_on_plate_x = Math.Abs(Cursor.Position.X - Me.DesktopLocation.X)
-        Where_on_plate_y = Math.Abs(Cursor.Position.Y - Me.DesktopLocation.Y)
-      End While
+      If Where_on_plate_x > TitleBar.Width Or Where_on_plate_y > TitleBar.Height Then
+        Where_on_plate_x = Math.Abs(Cursor.Position.X - Me.Location.X)
+        Where_on_plate_y = Math.Abs(Cursor.Position.Y - Me.Location.Y)
+      End If
     End If
   End Sub
   Public Sub backupDB(ByVal Origin As String, ByVal Purpose As String, ByVal overWrite As Boolean)

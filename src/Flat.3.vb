@@ -185,7 +185,7 @@ Partial Public Class flat
             Dim room_query_chkDs As New DataSet
 
             With conn1
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 .ConnectionString = strConn
                 .Open()
 
@@ -220,7 +220,7 @@ Partial Public Class flat
             Dim i
 
             With conn1
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 .ConnectionString = strConn
                 .Open()
 
@@ -269,7 +269,7 @@ Partial Public Class flat
         Dim strSQL As String
 
         With conn1
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn
             .Open()
 

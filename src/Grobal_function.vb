@@ -270,7 +270,7 @@ Module Grobal_function
         If MsgBox("ข้อมูลรายการนำเข้านำออกสินค้าและจำนวนสินค้าคงเหลือในโกดังทั้งหมดจะสูญหาย" & vbLf & "คุณต้องการทำหรือไม่?", MsgBoxStyle.YesNo, "คำยืนยัน") = MsgBoxResult.Yes Then
             Dim chk_conn As New OleDbConnection
             With chk_conn
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = Global_Var.strConn

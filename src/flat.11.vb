@@ -103,7 +103,7 @@ Partial Public Class flat
     End Function
     Private Function Is_room_spacing(ByVal room_number As String) As Boolean
         With conn1
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn
             .Open()
         End With

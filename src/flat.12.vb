@@ -27,8 +27,8 @@ Partial Public Class flat
                 Dim cnnStr1 As OleDbConnection
                 cnnStr1 = conn1
                 ' Open throws on a connection that is already open. So every step below closes
-                ' conn1 when it is done, and only a stuck Connecting state is closed here.
-                If cnnStr1.State = ConnectionState.Connecting Then
+                ' conn1 when it is done, and one left open is closed here.
+                If cnnStr1.State <> ConnectionState.Closed Then
                     cnnStr1.Close()
                 End If
                 cnnStr1.ConnectionString = strconn
@@ -47,7 +47,7 @@ Partial Public Class flat
                     ' open connection
                     Dim cnnStr As OleDbConnection
                     cnnStr = conn1
-                    If cnnStr.State = ConnectionState.Connecting Then
+                    If cnnStr.State <> ConnectionState.Closed Then
                         cnnStr.Close()
                     End If
                     cnnStr.ConnectionString = strconn
@@ -70,7 +70,7 @@ Partial Public Class flat
 
                         Dim cnnStr2 As OleDbConnection
                         cnnStr2 = conn1
-                        If cnnStr2.State = ConnectionState.Connecting Then
+                        If cnnStr2.State <> ConnectionState.Closed Then
                             cnnStr2.Close()
                         End If
                         cnnStr2.ConnectionString = strconn
@@ -93,7 +93,7 @@ Partial Public Class flat
                             ' open
                             Dim cnnStr3 As OleDbConnection
                             cnnStr3 = conn1
-                            If cnnStr3.State = ConnectionState.Connecting Then
+                            If cnnStr3.State <> ConnectionState.Closed Then
                                 cnnStr3.Close()
                             End If
                             cnnStr3.ConnectionString = strconn
@@ -117,7 +117,7 @@ Partial Public Class flat
                             ' open
                             Dim cnnStr3 As OleDbConnection
                             cnnStr3 = conn1
-                            If cnnStr3.State = ConnectionState.Connecting Then
+                            If cnnStr3.State <> ConnectionState.Closed Then
                                 cnnStr3.Close()
                             End If
                             cnnStr3.ConnectionString = strconn
@@ -137,7 +137,7 @@ Partial Public Class flat
                         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                         Dim cnnStr6 As OleDbConnection
                         cnnStr6 = conn1
-                        If cnnStr6.State = ConnectionState.Connecting Then
+                        If cnnStr6.State <> ConnectionState.Closed Then
                             cnnStr6.Close()
                         End If
                         cnnStr6.ConnectionString = strconn
@@ -201,13 +201,15 @@ Partial Public Class flat
                     conn1.Close()
                 End If
             Catch
-                ' Only error number 5 shows a message and leaves early. Any other error falls
+                ' Only error number 5 leaves early. Any other error shows its description and falls
                 ' through to the cursor reset below.
                 If Err.Number = 5 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
                     Exit Sub
+                Else
+                    MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 End If
             Finally
                 ' Close on an already closed connection does not throw, so this is harmless after

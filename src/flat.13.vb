@@ -187,13 +187,15 @@ Partial Public Class flat
             End If
 
         Catch ex As Exception
-            ' Only error number 5 shows a message and leaves early. The Finally block closes the
-            ' connection on every path.
+            ' Only error number 5 leaves early; any other error shows its description. The
+            ' Finally block closes the connection on every path.
             If Err.Number = 5 Then
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 output_save_btn.Focus()
                 conn1.Close()
                 Exit Sub
+            Else
+                MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
         Finally
             conn1.Close()

@@ -122,7 +122,7 @@ Partial Public Class flat
         With conn1
             ' Each query closes the connection afterwards, so it is reopened here.
             ' ConnectionString can only be set while the connection is closed.
-            If (.State = ConnectionState.Connecting) Then
+            If (.State <> ConnectionState.Closed) Then
                 .Close()
             End If
 
@@ -160,7 +160,7 @@ Partial Public Class flat
         Dim last_date_in_this_month
 
         With conn1
-            If (.State = ConnectionState.Connecting) Then
+            If (.State <> ConnectionState.Closed) Then
                 .Close()
             End If
 
@@ -187,7 +187,7 @@ Partial Public Class flat
             For i = 0 To (ds1.Tables("room").Rows.Count) - 1
 
                 With Me.conn1
-                    If (.State = ConnectionState.Connecting) Then
+                    If (.State <> ConnectionState.Closed) Then
                         .Close()
                     End If
 

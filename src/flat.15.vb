@@ -119,7 +119,7 @@ Partial Public Class flat
             Dim sqlc As Object
             'เปิดฐานข้อมูล
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     conn1.Close()
                 End If
                 .ConnectionString = strConn
@@ -277,7 +277,7 @@ Partial Public Class flat
                 End If
 
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         conn1.Close()
                     End If
                     .ConnectionString = strConn
@@ -292,7 +292,7 @@ Partial Public Class flat
             Else
                 'เปิดฐานข้อมูล
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         conn1.Close()
                     End If
                     .ConnectionString = strConn
@@ -344,7 +344,7 @@ Partial Public Class flat
 
                 'เปิดฐานข้อมูล
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         conn1.Close()
                     End If
                     .ConnectionString = strConn
@@ -393,7 +393,7 @@ Partial Public Class flat
             print_state_now = "rubjai"
             'เปิดฐานข้อมูล
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     conn1.Close()
                 End If
                 .ConnectionString = strConn
@@ -414,7 +414,7 @@ Partial Public Class flat
             If data.Tables("rub_jai_chk").Rows.Count <> 0 Then
                 'เปิดฐานข้อมูล
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         conn1.Close()
                     End If
                     .ConnectionString = strConn

@@ -185,7 +185,7 @@ Partial Public Class flat
             ' further down.
             If bainee_ds.Tables.Item("bai_nee").Rows(0).Item("status_DB") = "n" Then
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn
                     .Open()
                 End With
@@ -200,7 +200,7 @@ Partial Public Class flat
                     lock_bainee_edit()
                 Else
                     With conn1
-                        If .State = ConnectionState.Connecting Then .Close()
+                        If .State <> ConnectionState.Closed Then .Close()
                         .ConnectionString = strConn
                         .Open()
                     End With
@@ -223,7 +223,7 @@ Partial Public Class flat
                         lock_bainee_edit()
                     Else
                         With conn1
-                            If .State = ConnectionState.Connecting Then .Close()
+                            If .State <> ConnectionState.Closed Then .Close()
                             .ConnectionString = strConn
                             .Open()
                         End With

@@ -27,7 +27,7 @@ Partial Public Class flat
         Try
             Cursor.Current = Cursors.WaitCursor
             With conn1
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 ' OleDbConnection accepts a new ConnectionString only while it is closed.
                 .ConnectionString = strConn
                 .Open()
@@ -249,11 +249,13 @@ Partial Public Class flat
                 Catch
                 End Try
             End If
-            ' Only error number 5 shows a message. Any other error ends the handler with no
-            ' message and leaves the screen as it was.
+            ' Error number 5 shows the database message and any other error its description; the
+            ' screen stays as it was.
             If Err.Number = 5 Then
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 conn1.Close()
+            Else
+                MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
         Finally
             ' Runs on every path. Close on an already closed OleDbConnection does nothing, so the

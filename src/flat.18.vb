@@ -23,7 +23,7 @@ Partial Public Class flat
         Try
 
             With conn1
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 .ConnectionString = Global_Var.strConn
                 .Open()
             End With
@@ -58,6 +58,8 @@ Partial Public Class flat
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 conn1.Close()
                 Exit Sub
+            Else
+                MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
 
 
@@ -71,7 +73,7 @@ Partial Public Class flat
 
 
             With conn1
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 .ConnectionString = Global_Var.strConn
                 .Open()
             End With
@@ -106,7 +108,7 @@ Partial Public Class flat
             conn1.Close()
             'update value
             With conn1
-                If .State = ConnectionState.Connecting Then .Close()
+                If .State <> ConnectionState.Closed Then .Close()
                 .ConnectionString = Global_Var.strConn
                 .Open()
             End With

@@ -516,7 +516,7 @@ Partial Public Class flat
                         ds6.Clear()
                         With conn1
 
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
 

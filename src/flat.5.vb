@@ -30,7 +30,7 @@ Partial Public Class flat
         ' Setting ConnectionString on an open connection throws, so conn1 must already be closed
         ' here; each method closes it after filling.
         With conn1
-            If (.State = ConnectionState.Connecting) Then .Close()
+            If (.State <> ConnectionState.Closed) Then .Close()
             .ConnectionString = strConn
             .Open()
         End With

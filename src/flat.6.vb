@@ -13,7 +13,7 @@ Partial Public Class flat
         If MsgBox("คุณต้องการกำหนดค่าห้องพักทุกห้องเป็น " & set_room_rate_all_value_txt.Text & "บาทต่อเดือน ใช่หรือไม่", 4, "แฟลต") = MsgBoxResult.Yes Then
             Try
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
 
@@ -78,7 +78,7 @@ Partial Public Class flat
         ' OleDbConnection throws.
         conn1.Close()
         With conn1
-            If .State = ConnectionState.Connecting Then
+            If .State <> ConnectionState.Closed Then
                 .Close()
             End If
 
@@ -150,7 +150,7 @@ Partial Public Class flat
 
         conn1.Close()
         With conn1
-            If .State = ConnectionState.Connecting Then
+            If .State <> ConnectionState.Closed Then
                 .Close()
             End If
 
@@ -172,7 +172,7 @@ Partial Public Class flat
             If ds1.Tables("room_chk").Rows(0).Item("status_DB") = "a" Then
                 'deleted room in table room
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
 
@@ -195,7 +195,7 @@ Partial Public Class flat
 
                 'Delete in table unit_water
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
 
@@ -217,7 +217,7 @@ Partial Public Class flat
                         ds1.Tables("unit_water_chk").Rows(0).Item("unit_last_DB") = "0") Then 'find value for lock
 
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
 
@@ -243,7 +243,7 @@ Partial Public Class flat
 
                 'Delete in table unit_electric
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
 
@@ -262,7 +262,7 @@ Partial Public Class flat
                         ds1.Tables("unit_electric_chk").Rows(0).Item("unit_last_DB") = "0") Then 'find value for lock
 
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
 
@@ -325,7 +325,7 @@ Partial Public Class flat
         End If
         Try
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
 
@@ -411,7 +411,7 @@ Partial Public Class flat
             'search room number 
             ds_input.Clear()
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
 
@@ -485,7 +485,7 @@ Partial Public Class flat
                 ' A new tenant may only be recorded in a room with status 'a'.
                 If ds_input.Tables("room").Rows(0).Item("status_DB") = "a" Then
                     With conn1
-                        If .State = ConnectionState.Connecting Then
+                        If .State <> ConnectionState.Closed Then
                             .Close()
                         End If
 

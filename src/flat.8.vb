@@ -78,7 +78,7 @@ Partial Public Class flat
                 xSql = "DELETE * FROM room WHERE (room_number_DB=?)"
                 ' ConnectionString can only be set while the connection is closed, so every step
                 ' closes conn1 before setting it and reopening.
-                If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                If conn1.State <> ConnectionState.Closed Then conn1.Close()
                 conn1.ConnectionString = strConn
                 conn1.Open()
 
@@ -88,7 +88,7 @@ Partial Public Class flat
                 xCmd.Parameters.AddWithValue("?", tab1_1 & "")
                 xCmd.ExecuteNonQuery()
                 conn1.Close()
-                If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                If conn1.State <> ConnectionState.Closed Then conn1.Close()
                 conn1.ConnectionString = strConn
                 conn1.Open()
 
@@ -119,7 +119,7 @@ Partial Public Class flat
                 xCmd.Parameters.AddWithValue("?", dateTime & "")
                 xCmd.ExecuteNonQuery()
                 conn1.Close()
-                If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                If conn1.State <> ConnectionState.Closed Then conn1.Close()
                 conn1.ConnectionString = strConn
                 conn1.Open()
 
@@ -171,7 +171,7 @@ Partial Public Class flat
                 Try
                     'ลบห้องเก่า
                     xSql = "DELETE * FROM room WHERE (room_number_DB=?)"
-                    If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                    If conn1.State <> ConnectionState.Closed Then conn1.Close()
                     conn1.ConnectionString = strConn
                     conn1.Open()
 
@@ -179,7 +179,7 @@ Partial Public Class flat
                     xCmd3.Parameters.AddWithValue("?", tab1_1 & "")
                     xCmd3.ExecuteNonQuery()
                     conn1.Close()
-                    If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                    If conn1.State <> ConnectionState.Closed Then conn1.Close()
                     conn1.ConnectionString = strConn
                     conn1.Open()
 
@@ -206,7 +206,7 @@ Partial Public Class flat
                     xCmd.Parameters.AddWithValue("?", dateTime & "")
                     xCmd.ExecuteNonQuery()
                     conn1.Close()
-                    If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                    If conn1.State <> ConnectionState.Closed Then conn1.Close()
                     conn1.ConnectionString = strConn
                     conn1.Open()
 
@@ -229,7 +229,7 @@ Partial Public Class flat
                     conn1.Close()
 
                     'บันทึกหน่วยไฟ
-                    If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                    If conn1.State <> ConnectionState.Closed Then conn1.Close()
                     conn1.ConnectionString = strConn
                     conn1.Open()
 
@@ -250,7 +250,7 @@ Partial Public Class flat
                     conn1.Close()
 
                     'บันทึกหน่วยน้ำ
-                    If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                    If conn1.State <> ConnectionState.Closed Then conn1.Close()
                     conn1.ConnectionString = strConn
                     conn1.Open()
 
@@ -281,7 +281,7 @@ Partial Public Class flat
                 conn1.Close()
                 ' This block runs only when the inserts above succeeded.
                 Try
-                    If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                    If conn1.State <> ConnectionState.Closed Then conn1.Close()
                     conn1.ConnectionString = strConn
                     conn1.Open()
                     xDs = New DataSet
@@ -295,7 +295,7 @@ Partial Public Class flat
                     adap1.Fill(xDs, "unit_water")
 
                     conn1.Close()
-                    If conn1.State = ConnectionState.Connecting Then conn1.Close()
+                    If conn1.State <> ConnectionState.Closed Then conn1.Close()
                     conn1.ConnectionString = strConn
                     conn1.Open()
 

@@ -121,7 +121,7 @@ Partial Public Class flat
                 str_sql = "DELETE * FROM room WHERE (room_number_DB=?)"
 
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn
                     .Open()
                 End With
@@ -132,7 +132,7 @@ Partial Public Class flat
                 conn1.Close()
 
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn
                     .Open()
                 End With
@@ -167,7 +167,7 @@ Partial Public Class flat
 
 
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn
                     .Open()
                 End With
@@ -195,7 +195,7 @@ Partial Public Class flat
                 conn1.Close()
 
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn
                     .Open()
                 End With
@@ -214,7 +214,7 @@ Partial Public Class flat
                 conn1.Close()
 
                 With conn1
-                    If .State = ConnectionState.Connecting Then .Close()
+                    If .State <> ConnectionState.Closed Then .Close()
                     .ConnectionString = strConn
                     .Open()
                 End With

@@ -65,6 +65,8 @@ Public Class list
                 MsgBox("รหัสสินค้า " & code_txt.Text & " มีอยู่ในฐานข้อมูลแล้ว", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 code_txt.Focus()
                 code_txt.SelectAll()
+            Else
+                MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
         End Try
     End Sub

@@ -197,9 +197,8 @@ Public Class restore
         Dim fn2() As String = fn1(0).Split("-")
         fn2(0) = fn2(0).Replace("stockMNbackup", "")
         Dim result2 As Object = False
-        ' Only the year length is short-circuited; the month and day CInt calls all run, so a
-        ' non-numeric part throws.
-        If fn2.Length = 3 AndAlso fn2(0).Length = 4 AndAlso (CInt(fn2(1)) <= 12 And CInt(fn2(1)) > 0 And CInt(fn2(2)) <= 31) Then result2 = True
+        ' A non-numeric month or day leaves result2 False before the CInt calls run.
+        If fn2.Length = 3 AndAlso fn2(0).Length = 4 AndAlso IsNumeric(fn2(1)) AndAlso IsNumeric(fn2(2)) AndAlso (CInt(fn2(1)) <= 12 And CInt(fn2(1)) > 0 And CInt(fn2(2)) <= 31) Then result2 = True
         '##### ค่อนข้างมั่นใจแล้วว่าชื่อไฟล์ถูกตามรูปแบบที่ต้องการ ########
 
         Return result1 And result2 'True = มีข้อมูลกู้คืน

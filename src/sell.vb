@@ -73,7 +73,7 @@ Public Class sell
         Cursor.Current = Cursors.WaitCursor
         ' The connection is opened for each lookup and closed on every exit path of Process_Add.
         With conn3
-            If .State = ConnectionState.Connecting Then
+            If .State <> ConnectionState.Closed Then
                 .Close()
             End If
             .ConnectionString = strConn

@@ -13,7 +13,7 @@ Partial Public Class update_version
 
         '---ตรวจสอบว่าถ้า conn ไว้ ให้ปิดซะ---
 
-        If conn5.State = ConnectionState.Connecting Then
+        If conn5.State <> ConnectionState.Closed Then
             conn5.Close()
         End If
         '---ดึง connectionstring ออกมาใช้---
@@ -90,7 +90,7 @@ Partial Public Class update_version
 
         '---ตรวจสอบว่าถ้า conn ไว้ ให้ปิดซะ---
 
-        If conn5.State = ConnectionState.Connecting Then
+        If conn5.State <> ConnectionState.Closed Then
             conn5.Close()
         End If
         '---ดึง connectionstring ออกมาใช้---

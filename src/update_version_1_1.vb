@@ -23,7 +23,7 @@ Public Class update_version_1_1
         Dim deleteStr, sqlstr_field As String
         Try
         With cn
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn                     ' กำหนดค่า  Connection String ขึ้นอยู่กับต้องการเชื่อมไปยัง Data Source ใด
             '------------------------------------------------------------
             'เปิด Connection
@@ -73,7 +73,7 @@ Public Class update_version_1_1
         pgb.Value = pgb.Value + 8
 
         With cn   'เชื่อมต่อกับ database ใหม่
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             ' The new file must sit in the application's startup folder and open with the ACE 12.0
             ' provider.
             .ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;" & "data source=" & Application.StartupPath & "\database_1_1.mdb;" & "Jet OLEDB:Database Password=" & "dbpass"       ' กำหนดค่า  Connection String ขึ้นอยู่กับต้องการเชื่อมไปยัง Data Source ใด
@@ -172,7 +172,7 @@ Public Class update_version_1_1
         ' The old tables are emptied only after all six tables are copied. If any insert throws,
         ' these deletes never run and the old data stays in place.
         With cn   'เชื่อมต่อกับ database เดิม
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn     ' กำหนดค่า  Connection String ขึ้นอยู่กับต้องการเชื่อมไปยัง Data Source ใด
             '------------------------------------------------------------
             'เปิด Connection
@@ -216,7 +216,7 @@ Public Class update_version_1_1
         cn.Close()
 
         With cn
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = strConn_update_version     ' กำหนดค่า  Connection String ขึ้นอยู่กับต้องการเชื่อมไปยัง Data Source ใด
             '------------------------------------------------------------
             'เปิด Connection

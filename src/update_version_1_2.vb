@@ -26,7 +26,7 @@ Public Class update_version_1_2
         Dim oleConn As New OleDb.OleDbConnection
         Try
         With oleConn
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = Global_Var.strConn
             .Open()
         End With
@@ -69,7 +69,7 @@ Public Class update_version_1_2
 
         '----------นำข้อมูลใส่ลง table ใหม่-------------'
         With oleConn
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             ' The new database file is expected next to the executable, with the tables and
             ' columns named in the INSERT statements below.
             .ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;data source=" & Application.StartupPath & "\database_1_2.mdb;" & "Jet OLEDB:Database Password=dbpass"
@@ -152,7 +152,7 @@ Public Class update_version_1_2
         '------------ลบทุกตารางในฐานข้อมูล-----------'
         '-------------------------------------------'
         With oleConn
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = Global_Var.strConn
             .Open()
         End With
@@ -187,7 +187,7 @@ Public Class update_version_1_2
         '----------เปลี่ยนสถานะการ update----------------'
         '-----------------------------------------------'
         With oleConn
-            If .State = ConnectionState.Connecting Then .Close()
+            If .State <> ConnectionState.Closed Then .Close()
             .ConnectionString = Global_Var.strConn_update_version
             .Open()
         End With

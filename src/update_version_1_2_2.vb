@@ -98,7 +98,7 @@ Public Class update_version_1_2_2
     Try
       With conn1
         ' conn1 is reused for every step. Each step closes it in Finally and reopens it here.
-        If .State = ConnectionState.Connecting Then .Close()
+        If .State <> ConnectionState.Closed Then .Close()
         .ConnectionString = strConn
         .Open()
       End With
@@ -131,7 +131,7 @@ Public Class update_version_1_2_2
       Status_msg_txt.Text = "กำลังตรวจสอบและแก้ไขคอลัมน์เงินมัดจำตามความเหมาะสม"
       Me.Update()
       With conn1
-        If .State = ConnectionState.Connecting Then .Close()
+        If .State <> ConnectionState.Closed Then .Close()
         .ConnectionString = strConn
         .Open()
       End With
@@ -159,7 +159,7 @@ Public Class update_version_1_2_2
     chk_first_time = True
     Try
       With conn1
-        If .State = ConnectionState.Connecting Then .Close()
+        If .State <> ConnectionState.Closed Then .Close()
         .ConnectionString = strConn
         .Open()
       End With
@@ -208,7 +208,7 @@ Public Class update_version_1_2_2
       Me.Update()
       dataSet_load = New System.Data.DataSet
       With conn1
-        If .State = ConnectionState.Connecting Then .Close()
+        If .State <> ConnectionState.Closed Then .Close()
         .ConnectionString = strConn
         .Open()
       End With
@@ -225,7 +225,7 @@ Public Class update_version_1_2_2
       conn1.Close()
       pgb.Value += 12
       With conn1
-        If .State = ConnectionState.Connecting Then .Close()
+        If .State <> ConnectionState.Closed Then .Close()
         .ConnectionString = strConn
         .Open()
       End With
@@ -303,7 +303,7 @@ Public Class update_version_1_2_2
     ' only when steps 1 to 4 reported no problem, so an error here leaves the Tick handler.
     If update_ok Then
     With conn1
-      If .State = ConnectionState.Connecting Then .Close()
+      If .State <> ConnectionState.Closed Then .Close()
       .ConnectionString = strConn_update_version
       .Open()
 

@@ -85,7 +85,7 @@ Public Class update_version_1_3
             Dim Sql_str, iCmdxx
 
             With myConnection
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -130,7 +130,7 @@ Public Class update_version_1_3
             Me.Update()
 
             With myConnection
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -173,7 +173,7 @@ Public Class update_version_1_3
             Dim Sql_str, iCmdxx
 
             With myConnection
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -240,7 +240,7 @@ Public Class update_version_1_3
 
 
             With myConnection
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -265,7 +265,7 @@ Public Class update_version_1_3
 
             pgb.Value += 12
             With myConnection
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -363,7 +363,7 @@ Public Class update_version_1_3
             Dim Sql_str, iCmdxx
 
             With myConnection
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -397,7 +397,7 @@ Public Class update_version_1_3
             Dim Sql_str, iCmdxx
 
             With myConnection
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -438,7 +438,7 @@ Public Class update_version_1_3
             Dim loopnow2
 
             With myConnection
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -490,7 +490,7 @@ Public Class update_version_1_3
         ' strConn_update_version after all steps, whatever their outcome. It is outside any Try,
         ' so an error here leaves Process before the close button is shown.
         With myConnection
-            If .State = ConnectionState.Connecting Then
+            If .State <> ConnectionState.Closed Then
                 .Close()
             End If
             .ConnectionString = strConn_update_version

@@ -338,13 +338,16 @@ Public Class FlatRoomsTests
                       Click(f.namfai_opt2)
                       Assert.Equal("แก้ไขมิเตอร์น้ำห้อง 101 40 52", f.nam_group.Text & " " & f.nam_first_txt.Text & " " & f.nam_last_txt.Text)
                       Assert.Equal("จดเมื่อวันที่ 1 ธันวาคม 2569", f.fai_date2.Text)
+                      ' A number too large to save leaves the reading as it was.
+                      Type(f.nam_last_txt, "99999999999")
+                      f.nam_save_btn.PerformClick()
                       Type(f.nam_last_txt, "55")
                       f.nam_save_btn.PerformClick()
                       Type(f.fai_last_txt, "630")
                       f.fai_save_btn.PerformClick()
                       Assert.Equal("W20261101000000,101,0,40,1/11/2569,25691101;W20261201000000,101,40,55,1/12/2569,25691201", Rows("SELECT * FROM unit_water ORDER BY index_DB"))
                       Assert.Equal("E20261201000000,101,500,630,1/12/2569,25691201", Rows("SELECT * FROM unit_electric"))
-                      Assert.Equal({"แก้ไขมิเตอร์น้ำเรียบร้อยแล้ว", "แก้ไขมิเตอร์ไฟฟ้าเรียบร้อยแล้ว"}, Messages.Skip(1))
+                      Assert.Equal({"เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", "แก้ไขมิเตอร์น้ำเรียบร้อยแล้ว", "แก้ไขมิเตอร์ไฟฟ้าเรียบร้อยแล้ว"}, Messages.Skip(1))
                   End Sub)
     End Sub
 

@@ -84,6 +84,10 @@ Public Class SellTests
         Run(Sub()
                 Dim s = Open_sell()
                 Enter_codes(s, "A1", "B2", "C3")
+                ' Without a line clicked the button removes nothing.
+                s.sell_code_txt.Text = "B2"
+                s.sell_del_btn.PerformClick()
+                Assert.Equal("A1,B2,C3 n=3 sum=49.5", Bill(s))
                 Click_line(s, 1)
                 s.sell_del_btn.PerformClick()
                 Assert.Equal("A1,C3, n=2 sum=19.5", Bill(s))
@@ -111,6 +115,9 @@ Public Class SellTests
                 s.sell_del_btn.PerformClick()
                 Enter_codes(s, "C3")
                 Assert.Equal("C3,A1,C3,,, n=3 sum=26.5", Bill(s))
+                ' Every unit of a quantity fills a blank left by the deletes, in order.
+                Enter_codes(s, "B2*2")
+                Assert.Equal("C3,A1,C3,B2,B2,,, n=5 sum=86.5", Bill(s))
                 Sign_out()
             End Sub)
     End Sub

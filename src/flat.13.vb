@@ -24,7 +24,7 @@ Partial Public Class flat
             ' The connection is reopened for each query and closed right after it. The same
             ' pattern repeats below.
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -37,7 +37,7 @@ Partial Public Class flat
             If ds.Tables("room").Rows.Count <> 0 Then
 
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
                     .ConnectionString = strConn
@@ -56,7 +56,7 @@ Partial Public Class flat
                 Dim k4
                 For i = 0 To ds.Tables("room").Rows.Count - 1
                     With conn1
-                        If .State = ConnectionState.Connecting Then
+                        If .State <> ConnectionState.Closed Then
                             .Close()
                         End If
                         .ConnectionString = strConn
@@ -74,7 +74,7 @@ Partial Public Class flat
                     ' electric reading. Skipped rooms still use up a number from i.
                     If ds2.Tables("unit_electric").Rows.Count <> 0 And ds2.Tables("unit_water").Rows.Count <> 0 Then
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
                             .ConnectionString = strConn
@@ -106,7 +106,7 @@ Partial Public Class flat
 
                 conn1.Close()
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
                     .ConnectionString = strConn
@@ -127,7 +127,7 @@ Partial Public Class flat
 
 
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
                             .ConnectionString = strConn
@@ -142,7 +142,7 @@ Partial Public Class flat
                         adap1.Fill(ds2, "unit_water")
                         conn1.Close()
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
                             .ConnectionString = strConn
@@ -187,13 +187,15 @@ Partial Public Class flat
             End If
 
         Catch ex As Exception
-            ' Only error number 5 shows a message and leaves early. The Finally block closes the
-            ' connection on every path.
+            ' Only error number 5 leaves early; any other error shows its description. The
+            ' Finally block closes the connection on every path.
             If Err.Number = 5 Then
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", MsgBoxStyle.Critical, "ข้อผิดพลาด")
                 output_save_btn.Focus()
                 conn1.Close()
                 Exit Sub
+            Else
+                MsgBox(Err.Description, MsgBoxStyle.Critical, "ข้อผิดพลาด")
             End If
         Finally
             conn1.Close()
@@ -210,7 +212,7 @@ Partial Public Class flat
             print_state_now = "rubjai"
             Dim ds As DataSet
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
                 .ConnectionString = strConn
@@ -227,7 +229,7 @@ Partial Public Class flat
             conn1.Close()
             If ds.Tables("rub_jai_chk").Rows.Count <> 0 Then
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
                     .ConnectionString = strConn
@@ -262,7 +264,7 @@ Partial Public Class flat
     ''' </summary>
     Private Function this_mounth_Is_created_rubjai() As Boolean
         With conn1
-            If .State = ConnectionState.Connecting Then
+            If .State <> ConnectionState.Closed Then
                 .Close()
             End If
             .ConnectionString = strConn

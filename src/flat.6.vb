@@ -13,7 +13,7 @@ Partial Public Class flat
         If MsgBox("คุณต้องการกำหนดค่าห้องพักทุกห้องเป็น " & set_room_rate_all_value_txt.Text & "บาทต่อเดือน ใช่หรือไม่", 4, "แฟลต") = MsgBoxResult.Yes Then
             Try
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
 
@@ -33,7 +33,7 @@ Partial Public Class flat
                 Process_room_now_view("insetroom")
                 MsgBox("เปลี่ยนแปลงราคาห้องต่อเดือน ทุกห้องแล้ว", 64, "แฟลต")
             Catch
-                If Err.Number = 5 Then
+                If Err.Number <> 0 Then
                     MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", 16, "ข้อผิดพลาด")
                     output_save_btn.Focus()
                     conn1.Close()
@@ -78,7 +78,7 @@ Partial Public Class flat
         ' OleDbConnection throws.
         conn1.Close()
         With conn1
-            If .State = ConnectionState.Connecting Then
+            If .State <> ConnectionState.Closed Then
                 .Close()
             End If
 
@@ -116,6 +116,8 @@ Partial Public Class flat
             Catch ex As Exception
                 MsgBox("เกิดการผิดพลาดในการติดต่อกับฐานข้อมูลโปรดตรวจสอบ", 16, "แฟลต")
                 conn1.Close()
+                Cursor.Current = Cursors.Default
+                Exit Sub
             Finally
                 conn1.Close()
             End Try
@@ -148,7 +150,7 @@ Partial Public Class flat
 
         conn1.Close()
         With conn1
-            If .State = ConnectionState.Connecting Then
+            If .State <> ConnectionState.Closed Then
                 .Close()
             End If
 
@@ -170,7 +172,7 @@ Partial Public Class flat
             If ds1.Tables("room_chk").Rows(0).Item("status_DB") = "a" Then
                 'deleted room in table room
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
 
@@ -193,7 +195,7 @@ Partial Public Class flat
 
                 'Delete in table unit_water
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
 
@@ -215,7 +217,7 @@ Partial Public Class flat
                         ds1.Tables("unit_water_chk").Rows(0).Item("unit_last_DB") = "0") Then 'find value for lock
 
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
 
@@ -241,7 +243,7 @@ Partial Public Class flat
 
                 'Delete in table unit_electric
                 With conn1
-                    If .State = ConnectionState.Connecting Then
+                    If .State <> ConnectionState.Closed Then
                         .Close()
                     End If
 
@@ -260,7 +262,7 @@ Partial Public Class flat
                         ds1.Tables("unit_electric_chk").Rows(0).Item("unit_last_DB") = "0") Then 'find value for lock
 
                         With conn1
-                            If .State = ConnectionState.Connecting Then
+                            If .State <> ConnectionState.Closed Then
                                 .Close()
                             End If
 
@@ -310,6 +312,7 @@ Partial Public Class flat
 
     Private Sub set_detail_same_save_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles set_detail_same_save_btn.Click
         Dim i
+        Dim trans As OleDbTransaction = Nothing
         If set_detail_same_waterprotect_txt.Text = "" Then
             set_detail_same_waterprotect_txt.Focus()
             set_detail_same_waterprotect_txt.SelectAll()
@@ -322,7 +325,7 @@ Partial Public Class flat
         End If
         Try
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
 
@@ -336,11 +339,12 @@ Partial Public Class flat
             ' that snapshot, not from a row that was just deleted.
             adap1 = New OleDbDataAdapter("SELECT * FROM room", conn1)
             adap1.Fill(ds_check, "room")
+            trans = conn1.BeginTransaction()
 
             'Deleted and Insert  of room
             For i = 0 To ds_check.Tables("room").Rows.Count - 1
                 Dim commandRW = "DELETE * FROM room WHERE (room_number_DB=?)"
-                Dim cmdRW As New OleDbCommand(commandRW, conn1)
+                Dim cmdRW As New OleDbCommand(commandRW, conn1, trans)
                 ' Concatenating "" turns a DBNull field into an empty string. This way a null
                 ' column becomes "" in the new row instead of failing.
                 cmdRW.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("room_number_DB") & "")
@@ -348,7 +352,7 @@ Partial Public Class flat
 
                 commandRW = "INSERT INTO room (" & room_cols & ") VALUES ("
                 commandRW &= "?,?,?,?,?,?,?,?,?,?,?,?)"
-                Dim cmd2 As New OleDbCommand(commandRW, conn1)
+                Dim cmd2 As New OleDbCommand(commandRW, conn1, trans)
                 cmd2.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("room_number_DB") & "")
                 cmd2.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("status_DB") & "")
                 cmd2.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("name_DB") & "")
@@ -365,9 +369,11 @@ Partial Public Class flat
                 cmd2.Parameters.AddWithValue("?", ds_check.Tables("room").Rows(i).Item("input_date_DB") & "")
                 cmd2.ExecuteNonQuery()
             Next i
+            trans.Commit()
 
         Catch
-            If Err.Number = 5 Then
+            If trans IsNot Nothing Then trans.Rollback()
+            If Err.Number <> 0 Then
                 MsgBox("เกิดข้อผิดพลาดระหว่างการติดต่อกับฐานข้อมูลโปรดลองอีกครั้ง", 16, "ข้อผิดพลาด")
                 output_save_btn.Focus()
                 conn1.Close()
@@ -405,7 +411,7 @@ Partial Public Class flat
             'search room number 
             ds_input.Clear()
             With conn1
-                If .State = ConnectionState.Connecting Then
+                If .State <> ConnectionState.Closed Then
                     .Close()
                 End If
 
@@ -479,7 +485,7 @@ Partial Public Class flat
                 ' A new tenant may only be recorded in a room with status 'a'.
                 If ds_input.Tables("room").Rows(0).Item("status_DB") = "a" Then
                     With conn1
-                        If .State = ConnectionState.Connecting Then
+                        If .State <> ConnectionState.Closed Then
                             .Close()
                         End If
 

@@ -24,17 +24,13 @@ Partial Public Class flat
             Dim tbGrid1 As New DataSet
             ' open connection
             Try
-                Dim cnnStr1 As OleDbConnection
-                cnnStr1 = conn1
                 ' Open throws on a connection that is already open. So every step below closes
                 ' conn1 when it is done, and one left open is closed here.
-                If cnnStr1.State <> ConnectionState.Closed Then
-                    cnnStr1.Close()
+                If conn1.State <> ConnectionState.Closed Then
+                    conn1.Close()
                 End If
-                cnnStr1.ConnectionString = strconn
-                cnnStr1.Open()
-                ' Only the local alias is dropped here. conn1 stays open for the adapter below.
-                cnnStr1 = Nothing
+                conn1.ConnectionString = strconn
+                conn1.Open()
                 ' clear table
                 tbGrid1.Clear()
                 ' read database first column
@@ -45,14 +41,12 @@ Partial Public Class flat
                 result_create = tbGrid1.Tables("room").Rows.Count
                 If tbGrid1.Tables("room").Rows.Count <> 0 Then
                     ' open connection
-                    Dim cnnStr As OleDbConnection
-                    cnnStr = conn1
-                    If cnnStr.State <> ConnectionState.Closed Then
-                        cnnStr.Close()
+                    If conn1.State <> ConnectionState.Closed Then
+                        conn1.Close()
                     End If
-                    cnnStr.ConnectionString = strconn
-                    cnnStr.Open()
-                    cnnStr = Nothing ' บันทึกค่าเริ่มต้น ใบแจ้งหนี้
+                    conn1.ConnectionString = strconn
+                    conn1.Open()
+                    ' บันทึกค่าเริ่มต้น ใบแจ้งหนี้
                     Dim sql
                     ' The three values must follow the column order in bai_nee_chk_cols: batch id,
                     ' month/year, invoice count.
@@ -68,14 +62,12 @@ Partial Public Class flat
                     For i = 0 To (tbGrid1.Tables("room").Rows.Count - 1)
                         ' open connection
 
-                        Dim cnnStr2 As OleDbConnection
-                        cnnStr2 = conn1
-                        If cnnStr2.State <> ConnectionState.Closed Then
-                            cnnStr2.Close()
+                        If conn1.State <> ConnectionState.Closed Then
+                            conn1.Close()
                         End If
-                        cnnStr2.ConnectionString = strconn
-                        cnnStr2.Open()
-                        cnnStr2 = Nothing ' clear table
+                        conn1.ConnectionString = strconn
+                        conn1.Open()
+                        ' clear table
                         tbGrid.Clear()
                         ' read database first column
                         'อ่านฐานข้อมูล มิเตอร์ไฟ
@@ -91,14 +83,11 @@ Partial Public Class flat
                         ' check row water meter.
                         If tbGrid.Tables("unit_water").Rows.Count = 0 Then
                             ' open
-                            Dim cnnStr3 As OleDbConnection
-                            cnnStr3 = conn1
-                            If cnnStr3.State <> ConnectionState.Closed Then
-                                cnnStr3.Close()
+                            If conn1.State <> ConnectionState.Closed Then
+                                conn1.Close()
                             End If
-                            cnnStr3.ConnectionString = strconn
-                            cnnStr3.Open()
-                            cnnStr3 = Nothing
+                            conn1.ConnectionString = strconn
+                            conn1.Open()
                             sql = "INSERT INTO unit_water (" & unit_water_cols & ") VALUES ("
                             ' This reading id comes from its own create_list_number call, not from
                             ' the batch number; the row kept below for the invoice carries the same id.
@@ -115,14 +104,11 @@ Partial Public Class flat
                         ' check row electric 1 meter.
                         If tbGrid.Tables("unit_electric").Rows.Count = 0 Then
                             ' open
-                            Dim cnnStr3 As OleDbConnection
-                            cnnStr3 = conn1
-                            If cnnStr3.State <> ConnectionState.Closed Then
-                                cnnStr3.Close()
+                            If conn1.State <> ConnectionState.Closed Then
+                                conn1.Close()
                             End If
-                            cnnStr3.ConnectionString = strconn
-                            cnnStr3.Open()
-                            cnnStr3 = Nothing
+                            conn1.ConnectionString = strconn
+                            conn1.Open()
                             sql = "INSERT INTO unit_electric (" & unit_electric_cols & ") VALUES ("
                             Dim id_e As String = "E" & create_list_number()
                             sql &= "'" & id_e & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Grobal_function.Convert_for_compare_date(Now.Date) & "')"
@@ -135,14 +121,11 @@ Partial Public Class flat
                         End If
                         ' end check
                         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-                        Dim cnnStr6 As OleDbConnection
-                        cnnStr6 = conn1
-                        If cnnStr6.State <> ConnectionState.Closed Then
-                            cnnStr6.Close()
+                        If conn1.State <> ConnectionState.Closed Then
+                            conn1.Close()
                         End If
-                        cnnStr6.ConnectionString = strconn
-                        cnnStr6.Open()
-                        cnnStr6 = Nothing
+                        conn1.ConnectionString = strconn
+                        conn1.Open()
 
                         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 

@@ -39,7 +39,7 @@ Public Class backup
             Return
         End If
         Cursor.Current = Cursors.WaitCursor
-        Grobal_function.create_backup_file(backup_path_txt.Text)
+        Global_function.create_backup_file(backup_path_txt.Text)
         Cursor.Current = Cursors.Default
         MsgBox("สำรองข้อมูลเรียบร้อยแล้ว", MsgBoxStyle.Information, "ระบบสำรองข้อมูล")
     End Sub

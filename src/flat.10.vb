@@ -33,7 +33,7 @@ Partial Public Class flat
                 ' The date is saved twice: as text for display and in comparable form for date
                 ' queries.
                 cmd1.Parameters.AddWithValue("@p5", CStr(Now.Date))
-                cmd1.Parameters.AddWithValue("@p6", Grobal_function.Convert_for_compare_date(Now.Date))
+                cmd1.Parameters.AddWithValue("@p6", Global_function.Convert_for_compare_date(Now.Date))
                 cmd1.ExecuteNonQuery()
 
             Catch
@@ -79,7 +79,7 @@ Partial Public Class flat
                 cmd1.Parameters.AddWithValue("@p5", ds_namfai.Tables("unit_water").Rows(enter_row).Item("date_DB") & "")
                 ' The compare date is rebuilt from the original date, not today, so the row keeps
                 ' its place in date order.
-                cmd1.Parameters.AddWithValue("@p6", Grobal_function.Convert_for_compare_date(ds_namfai.Tables("unit_water").Rows(enter_row).Item("date_DB")))
+                cmd1.Parameters.AddWithValue("@p6", Global_function.Convert_for_compare_date(ds_namfai.Tables("unit_water").Rows(enter_row).Item("date_DB")))
                 cmd1.ExecuteNonQuery()
                 tr.Commit()
 
@@ -125,7 +125,7 @@ Partial Public Class flat
                 cmd1.Parameters.AddWithValue("@p3", CStr(CInt(fai_first_txt.Text)))
                 cmd1.Parameters.AddWithValue("@p4", CStr(CInt(fai_last_txt.Text)))
                 cmd1.Parameters.AddWithValue("@p5", CStr(Now.Date))
-                cmd1.Parameters.AddWithValue("@p6", Grobal_function.Convert_for_compare_date(Now.Date))
+                cmd1.Parameters.AddWithValue("@p6", Global_function.Convert_for_compare_date(Now.Date))
                 cmd1.ExecuteNonQuery()
 
             Catch
@@ -164,7 +164,7 @@ Partial Public Class flat
                 cmd1.Parameters.AddWithValue("@p3", CStr(CInt(fai_first_txt.Text)))
                 cmd1.Parameters.AddWithValue("@p4", CStr(CInt(fai_last_txt.Text)))
                 cmd1.Parameters.AddWithValue("@p5", ds_namfai.Tables("unit_electric").Rows(enter_row).Item("date_DB") & "")
-                cmd1.Parameters.AddWithValue("@p6", Grobal_function.Convert_for_compare_date(ds_namfai.Tables("unit_electric").Rows(enter_row).Item("date_DB")))
+                cmd1.Parameters.AddWithValue("@p6", Global_function.Convert_for_compare_date(ds_namfai.Tables("unit_electric").Rows(enter_row).Item("date_DB")))
                 cmd1.ExecuteNonQuery()
                 tr.Commit()
 

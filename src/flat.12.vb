@@ -92,7 +92,7 @@ Partial Public Class flat
                             ' This reading id comes from its own create_list_number call, not from
                             ' the batch number; the row kept below for the invoice carries the same id.
                             Dim id_w As String = "W" & create_list_number()
-                            sql &= "'" & id_w & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Grobal_function.Convert_for_compare_date(Now.Date) & "')"
+                            sql &= "'" & id_w & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Global_function.Convert_for_compare_date(Now.Date) & "')"
                             Dim oCmd2 As New OleDbCommand(sql, conn1)
                             oCmd2.Parameters.AddWithValue("?", tbGrid1.Tables("room").Rows(i)("room_number_DB"))
                             oCmd2.ExecuteNonQuery()
@@ -111,7 +111,7 @@ Partial Public Class flat
                             conn1.Open()
                             sql = "INSERT INTO unit_electric (" & unit_electric_cols & ") VALUES ("
                             Dim id_e As String = "E" & create_list_number()
-                            sql &= "'" & id_e & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Grobal_function.Convert_for_compare_date(Now.Date) & "')"
+                            sql &= "'" & id_e & "',?,'" & 0 & "','" & 0 & "','" & Now.Date & "','" & Global_function.Convert_for_compare_date(Now.Date) & "')"
                             Dim oCmd3 As New OleDbCommand(sql, conn1)
                             oCmd3.Parameters.AddWithValue("?", tbGrid1.Tables("room").Rows(i)("room_number_DB"))
                             oCmd3.ExecuteNonQuery()
@@ -158,7 +158,7 @@ Partial Public Class flat
                         sql = "INSERT INTO bai_nee (" & bainee_cols & ") VALUES ("
                         ' Values must follow the order of bainee_cols. OLE DB "?" parameters bind
                         ' by position: room number, water reading index, electric reading index.
-                        sql &= "'P" & indexnumber_bai_nee_chk + i & "',?,'" & Now.Date & "','" & A & "','" & CInt(water_rate_p) & "','" & meter_protect_rate_p & "','" & center_rate_p & "','" & water_value_p & "','" & electric_value_p & "','" & CInt(tbGrid.Tables("unit_water").Rows(rowcheck_water)("unit_first_DB")) & "','" & CInt(tbGrid.Tables("unit_water").Rows(rowcheck_water)("unit_last_DB")) & "','" & CInt(tbGrid.Tables("unit_electric").Rows(rowcheck_electric1)("unit_first_DB")) & "','" & CInt(tbGrid.Tables("unit_electric").Rows(rowcheck_electric1)("unit_last_DB")) & "','" & 0 & "','" & "L" & indexnumber_bai_nee_chk & "','" & electric_rate_p & "',?,?,'" & Grobal_function.Convert_for_compare_date(Now.Date) & "')"
+                        sql &= "'P" & indexnumber_bai_nee_chk + i & "',?,'" & Now.Date & "','" & A & "','" & CInt(water_rate_p) & "','" & meter_protect_rate_p & "','" & center_rate_p & "','" & water_value_p & "','" & electric_value_p & "','" & CInt(tbGrid.Tables("unit_water").Rows(rowcheck_water)("unit_first_DB")) & "','" & CInt(tbGrid.Tables("unit_water").Rows(rowcheck_water)("unit_last_DB")) & "','" & CInt(tbGrid.Tables("unit_electric").Rows(rowcheck_electric1)("unit_first_DB")) & "','" & CInt(tbGrid.Tables("unit_electric").Rows(rowcheck_electric1)("unit_last_DB")) & "','" & 0 & "','" & "L" & indexnumber_bai_nee_chk & "','" & electric_rate_p & "',?,?,'" & Global_function.Convert_for_compare_date(Now.Date) & "')"
                         ' Declared as Object, so Parameters and ExecuteNonQuery are resolved at
                         ' run time.
                         Dim oCmd1 As Object = New OleDbCommand(sql, conn1)

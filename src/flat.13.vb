@@ -91,7 +91,7 @@ Partial Public Class flat
                         ' order held in rubjai_cols. Each charge is the rate times the latest
                         ' reading's last minus first units, e.g. 18 × (135 − 120) = 270.
                         sql05 = sql05 & "'RJ" & date1_chk_create_now + i & "','" & ds.Tables("room").Rows(i)("room_number_DB") & "','" & Now.Date & "','" & ds.Tables("room").Rows(i)("status_DB") & "','" & CInt(ds.Tables("room").Rows(i)("room_rate_DB")) & "','" & CInt(ds.Tables("room").Rows(i)("meter_protect_rate_DB")) & "','" & CInt(ds.Tables("room").Rows(i)("center_rate_DB")) & "','" & CInt(ds.Tables("room").Rows(i)("water_rate_DB")) * (CInt(ds2.Tables("unit_water").Rows(k4)("unit_last_DB")) - CInt(ds2.Tables("unit_water").Rows(k4)("unit_first_DB"))) & "','" & CInt(ds.Tables("room").Rows(i)("electric_rate_DB")) * (CInt(ds2.Tables("unit_electric").Rows(k1)("unit_last_DB")) - CInt(ds2.Tables("unit_electric").Rows(k1)("unit_first_DB"))) & "','" & 0 & "','" & 0 & "','" & 0 & "','" & "RJC" & date1_chk_create_now & "','" & ds2.Tables("unit_water").Rows(k4)("index_DB") & "','" & ds2.Tables("unit_electric").Rows(k1)("index_DB") & "','"
-                        sql05 = sql05 & Grobal_function.Convert_for_compare_date(CStr(Now.Date)) & "')"
+                        sql05 = sql05 & Global_function.Convert_for_compare_date(CStr(Now.Date)) & "')"
                         Dim comd05 As New OleDb.OleDbCommand(sql05, conn1)
                         comd05.ExecuteNonQuery()
                         conn1.Close()
@@ -166,7 +166,7 @@ Partial Public Class flat
                         Dim sql03 = "INSERT INTO rub_jai (" & rubjai_cols & ") VALUES ("
                         ' Amounts and reading IDs come from the bai_nee row as it is stored.
                         sql03 = sql03 & "'RJ" & date1_chk_create_now + i + k5 & "','" & ds.Tables("bai_nee").Rows(i)("room_number_DB") & "','" & Now.Date & "','" & status & "','" & room_value & "','" & CInt(ds.Tables("bai_nee").Rows(i)("water_meter_value_DB")) & "','" & CInt(ds.Tables("bai_nee").Rows(i)("center_value_DB")) & "','" & ds.Tables("bai_nee").Rows(i)("water_value_DB") & "','" & ds.Tables("bai_nee").Rows(i)("electric_value_DB") & "','" & 0 & "','" & 0 & "','" & 0 & "','" & "RJC" & date1_chk_create_now & "','" & ds.Tables("bai_nee").Rows(i)("unit_water_ID_DB") & "','" & ds.Tables("bai_nee").Rows(i)("unit_electric_ID_DB") & "','"
-                        sql03 = sql03 & Grobal_function.Convert_for_compare_date(CStr(Now.Date)) & "')"
+                        sql03 = sql03 & Global_function.Convert_for_compare_date(CStr(Now.Date)) & "')"
                         Dim comd03 As New OleDb.OleDbCommand(sql03, conn1)
                         comd03.ExecuteNonQuery()
                         conn1.Close()

@@ -241,7 +241,7 @@ Partial Public Class flat
         Dim arrdate
         arrdate = date_now.Split("/")
 
-        days_in_month = Grobal_function.set_date_in_month(CStr(arrdate(2)))
+        days_in_month = Global_function.set_date_in_month(CStr(arrdate(2)))
 
         date_now = days_in_month(arrdate(1) - 1) & "/" & arrdate(1) & "/" & arrdate(2)
 

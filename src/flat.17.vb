@@ -92,7 +92,7 @@ Partial Public Class flat
             'unit_electric_ID_DB
             sql1.Parameters.AddWithValue("?", ds_bainee_edit.Tables("bai_nee").Rows(0).Item("unit_electric_ID_DB") & "")
             'create_date_compare_DB
-            sql1.Parameters.AddWithValue("?", Grobal_function.Convert_for_compare_date(ds_bainee_edit.Tables("bai_nee").Rows(0).Item("create_date_DB")) & "")
+            sql1.Parameters.AddWithValue("?", Global_function.Convert_for_compare_date(ds_bainee_edit.Tables("bai_nee").Rows(0).Item("create_date_DB")) & "")
             sql1.ExecuteNonQuery()
             '-------------------------------------------------------------------------------------------
             'ห้อง
@@ -172,7 +172,7 @@ Partial Public Class flat
             'unit_electric_ID_DB
             cmd3.Parameters.AddWithValue("?", ds_bainee_edit.Tables("rub_jai").Rows(0).Item("unit_electric_ID_DB") & "")
             'create_date_compare_DB
-            cmd3.Parameters.AddWithValue("?", Grobal_function.Convert_for_compare_date(ds_bainee_edit.Tables("rub_jai").Rows(0).Item("create_date_DB")) & "")
+            cmd3.Parameters.AddWithValue("?", Global_function.Convert_for_compare_date(ds_bainee_edit.Tables("rub_jai").Rows(0).Item("create_date_DB")) & "")
             ' The date_compare_DB values here and in the meter tables are rebuilt from the stored
             ' date, not copied.
             cmd3.ExecuteNonQuery()
@@ -195,7 +195,7 @@ Partial Public Class flat
             'date_DB
             cmd4.Parameters.AddWithValue("?", ds_bainee_edit.Tables("unit_water").Rows(0).Item("date_DB") & "")
             'date_compare_DB
-            cmd4.Parameters.AddWithValue("?", Grobal_function.Convert_for_compare_date(ds_bainee_edit.Tables("unit_water").Rows(0).Item("date_DB")) & "")
+            cmd4.Parameters.AddWithValue("?", Global_function.Convert_for_compare_date(ds_bainee_edit.Tables("unit_water").Rows(0).Item("date_DB")) & "")
             cmd4.ExecuteNonQuery()
             sql4 = "DELETE * FROM unit_electric WHERE (index_DB=?)"
             cmd9 = New OleDbCommand(sql4, conn1, tx)
@@ -215,7 +215,7 @@ Partial Public Class flat
             'date_DB
             cmd5.Parameters.AddWithValue("?", ds_bainee_edit.Tables("unit_electric").Rows(0).Item("date_DB") & "")
             'date_compare_DB
-            cmd5.Parameters.AddWithValue("?", Grobal_function.Convert_for_compare_date(ds_bainee_edit.Tables("unit_electric").Rows(0).Item("date_DB")) & "")
+            cmd5.Parameters.AddWithValue("?", Global_function.Convert_for_compare_date(ds_bainee_edit.Tables("unit_electric").Rows(0).Item("date_DB")) & "")
             cmd5.ExecuteNonQuery()
             tx.Commit()
             ' Closed before the message box, so the connection is not held while the dialog waits

@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports stockMN.Grobal_function
+Imports stockMN.Global_function
 Imports stockMN.Global_Var
 
 Partial Public Class flat

@@ -17,7 +17,7 @@ Partial Public Class flat
             input_ident_txt.Focus()
             Exit Sub
         End If
-        If Grobal_function.ChkIdent(input_ident_txt.Text) = False Then
+        If Global_function.ChkIdent(input_ident_txt.Text) = False Then
             MsgBox("หมายเลขบัตรประจำตัวประชาชนไม่ถูกต้องโปรดตรวจสอบ", MsgBoxStyle.Information, "แฟลต")
             input_ident_txt.Focus()
             ' The whole ID is selected so it can be typed over at once.

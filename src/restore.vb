@@ -277,7 +277,7 @@ Public Class restore
                     MsgBox("ก่อนหน้ากู้คืนข้อมูลนี้ระบบจะทำการสำรองข้อมูลปัจจุบันให้อัตโนมัติ", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "ระบบสำรองข้อมูล")
                     ' This backup must stay before the first delete; once a delete runs, that
                     ' current file is gone.
-                    Grobal_function.create_backup_file(restore_path_mem)
+                    Global_function.create_backup_file(restore_path_mem)
 
                     ' Letters map to files as A database.mdb, B database_1_1.mdb, C
                     ' database_1_2.mdb, D update1_0.mdb. An exception partway leaves the earlier

@@ -2,7 +2,7 @@ Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
 Imports System.IO
 Imports System.Data.OleDb
-Module Grobal_function
+Module Global_function
     Sub event_page_open()
         ' Every call builds a new form, which is never an MDI child yet, so each matching event
         ' opens another window.

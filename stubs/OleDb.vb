@@ -63,16 +63,17 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Commit()
             Run("COMMIT")
+            Connection = Nothing
         End Sub
 
         Public Sub Rollback()
             Run("ROLLBACK")
+            Connection = Nothing
         End Sub
 
         Private Sub Run(sql As String)
             If Connection Is Nothing Then Throw New InvalidOperationException("The transaction has completed.")
             Call New OleDbCommand(sql, Connection).ExecuteNonQuery()
-            If sql <> "BEGIN" Then Connection = Nothing
         End Sub
     End Class
 

@@ -335,10 +335,8 @@ Public Class update_version_1_3
             End If
             myConnection.Close()
         Catch
-            If Err.Number = 5 Then
-                check_OK = False
-                myConnection.Close()
-            End If
+            check_OK = False
+            myConnection.Close()
         Finally
             myConnection.Close()
         End Try

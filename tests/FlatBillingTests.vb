@@ -228,6 +228,12 @@ Public Class FlatBillingTests
                               Assert.Empty(Messages)
                               Assert.Equal({"3102", "0", "0"}, {f.bainee_edit_room_rate_txt.Text, f.bainee_edit_nam_unit_txt.Text, f.bainee_edit_fai_unit_txt.Text})
                               f.bainee_edit_room_rate_txt.Text = "2500"
+                              ' A reading too large for a whole number: the error is shown and the bill stays.
+                              f.bainee_edit_nam_unit_txt.Text = "99999999999"
+                              f.bainee_edit_btn.PerformClick()
+                              Assert.NotEqual("แก้ไขรายการสำเร็จแล้ว", Messages.Single())
+                              Assert.Equal("3102", CStr(Invoice_of("102")("room_value_DB")))
+                              Messages.Clear()
                               f.bainee_edit_nam_unit_txt.Text = "10"
                               f.bainee_edit_fai_unit_txt.Text = "20"
                               f.bainee_edit_btn.PerformClick()

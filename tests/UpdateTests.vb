@@ -23,20 +23,25 @@ Public Class UpdateTests
     Public Sub Start_runs_update_1_3_on_a_version_1_2_database_then_signs_in_normally()
         Run(Sub()
                 Execute(Version_1_2)
+                ' A move-in with an empty date: the date step stops there and says so.
+                Execute("INSERT INTO room_inout (index_DB, room_number_DB) VALUES ('2', '102')")
                 Execute_on("update1_0.mdb", "INSERT INTO condition_update VALUES ('1_3', 1)")
                 For Each old In Directory.GetFiles(Folder, "*_BACKUP*.mdb")
                     File.Delete(old)
                 Next
                 ' The form counts down, updates, then waits for its exit button.
+                Dim report = ""
                 On_dialog(Function(f)
                               Dim u = DirectCast(f, update_version_1_3)
                               If Not u.close_btn.Visible Then Return False
+                              report = u.update_msg_txt.Text
                               u.close_btn.PerformClick()
                               Return True
                           End Function)
                 Assert.True(login.Process_chk_update())
                 Assert.False(xupdate_version_1_3.Visible)
                 Assert.Empty(Messages)
+                Assert.Contains("มีการผิดพลาดบางอย่างในการปรับปรุงเกี่ยวกับการเปรียบเทียบวันที่", report)
 
                 Assert.Equal({"0", "25550305"}, Query("SELECT madjam_DB, date_compare_DB FROM room_inout").Rows(0).ItemArray)
                 For Each filled In {"unit_water 25550305", "unit_electric 25551115", "rub_jai 25551201", "bai_nee 25551201"}
